@@ -7,7 +7,9 @@ Public Class DACONNECTION
     ''' </summary>
     Public Shared ReadOnly Property apathfinder() As String
         Get
-            Return AppDomain.CurrentDomain.BaseDirectory
+            Dim folder As String = AppDomain.CurrentDomain.BaseDirectory
+            If Not folder.EndsWith(IO.Path.DirectorySeparatorChar) Then folder &= IO.Path.DirectorySeparatorChar
+            Return folder
         End Get
     End Property
 End Class

@@ -36,6 +36,16 @@ Public Class FormattableCheckBoxColumn
     Inherits DataGridBoolColumn
     Public Event SetCellFormat As FormatCellEventHandler
 
+    ''' <summary>
+    ''' Stores the tick as given and at once, so that the grid's table holds it. Mono's
+    ''' DataGridBoolColumn would store a value equal to NullValue as DBNull (the files set NullValue to
+    ''' True), and its grid leaves the current row's edit pending.
+    ''' </summary>
+    Protected Overrides Sub SetColumnValueAtRow(ByVal source As CurrencyManager, ByVal rowNum As Integer, ByVal value As Object)
+        PropertyDescriptor.SetValue(source.List(rowNum), value)
+        If rowNum = source.Position Then source.EndCurrentEdit()
+    End Sub
+
     Protected Overloads Overrides Sub Paint(ByVal g As Graphics, ByVal bounds As Rectangle, ByVal source As CurrencyManager, ByVal rowNum As Integer, ByVal backBrush As Brush, ByVal foreBrush As Brush, ByVal alignToRight As Boolean)
         Dim e As New DataGridFormatCellEventArgs(rowNum, backBrush)
         RaiseEvent SetCellFormat(Me, e)

@@ -237,6 +237,8 @@ Partial Public Class readResumes
         For R = 0 To view1.Table.Rows.Count - 1
             DataGrid1(R, 1) = R + 1
         Next
+        ' Commits the ranks written through the grid, which Mono's DataGrid leaves as pending edits.
+        view1.Table.AcceptChanges()
         SizeColumnsToContent(DataGrid1, -1)
         ' The counter is updated only when at least one resume produced a row.
         DATASETCOUNTER = ds.Tables(0).Rows.Count
