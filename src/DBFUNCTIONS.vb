@@ -180,7 +180,7 @@ Public Class DBFUNCTIONS
         For Each row As DataRow In ds.Tables(0).Rows
             emails.Add(row(0).ToString)
         Next
-        Return String.Join(",", emails.ToArray(GetType(String)))
+        Return String.Join(",", CType(emails.ToArray(GetType(String)), String()))
     End Function
 
     ''' <summary>
@@ -207,16 +207,16 @@ Public Class DBFUNCTIONS
     End Function
 
     ''' <summary>
-    ''' Replaces the master lists with lists.Tables(0) (FUNCTIONID, FUNCTIONNM) and lists.Tables(1)
+    ''' Replaces the master lists with the tables FUNCTIONMASTER (FUNCTIONID, FUNCTIONNM) and KEYWORDMASTER
     ''' (FUNCTIONID, KEYWORDNM, WEIGHTAGE), and stores their version, in one transaction.
     ''' </summary>
     Public Sub REPLACE_MASTER_LISTS(ByVal lists As DataSet, ByVal version As Integer)
         Using conn As SqliteConnection = OpenConnection(), trans As SqliteTransaction = conn.BeginTransaction()
             NewCommand(conn, "DELETE FROM KEYWORDMASTER; DELETE FROM FUNCTIONMASTER", New Object() {}).ExecuteNonQuery()
-            For Each row As DataRow In lists.Tables(0).Rows
+            For Each row As DataRow In lists.Tables("FUNCTIONMASTER").Rows
                 NewCommand(conn, "INSERT INTO FUNCTIONMASTER VALUES (@p0, @p1)", New Object() {CInt(row("FUNCTIONID")), CStr(row("FUNCTIONNM"))}).ExecuteNonQuery()
             Next
-            For Each row As DataRow In lists.Tables(1).Rows
+            For Each row As DataRow In lists.Tables("KEYWORDMASTER").Rows
                 NewCommand(conn, "INSERT INTO KEYWORDMASTER VALUES (@p0, @p1, @p2)", New Object() {CInt(row("FUNCTIONID")), CStr(row("KEYWORDNM")), CInt(row("WEIGHTAGE"))}).ExecuteNonQuery()
             Next
             NewCommand(conn, "UPDATE TOOLSTATE SET LISTVERSION = @p0", New Object() {version}).ExecuteNonQuery()

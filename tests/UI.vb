@@ -8,6 +8,39 @@ Imports System.Reflection
 Public Module UI
     Public ReadOnly Messages As New List(Of String)
 
+    ''' <summary>
+    ''' Mono's ConfigurationManager reads no settings inside the test host: hand it the program's
+    ''' WSEMAILSTORE setting from RESUMERATER.exe.config, once the web services' own configuration
+    ''' system (set up by the first proxy) is in place.
+    ''' </summary>
+    Sub New()
+        Dim proxy As New RESUMERATER.WRWSEMAILSTORE.WSEMAILSTORE
+        Dim config As New Xml.XmlDocument
+        config.Load(RESUMERATER.DACONNECTION.apathfinder & "RESUMERATER.exe.config")
+        Dim settings As New ProgramSettings
+        settings.AppSettings("WSEMAILSTORE") = config.SelectSingleNode("//appSettings/add[@key='WSEMAILSTORE']/@value").Value
+        settings.Machine = GetType(Configuration.ConfigurationManager).GetMethod("ChangeConfigurationSystem", BindingFlags.Static Or BindingFlags.NonPublic).Invoke(Nothing, New Object() {settings})
+    End Sub
+
+    Private Class ProgramSettings
+        Implements Configuration.Internal.IInternalConfigSystem
+        Public ReadOnly AppSettings As New Specialized.NameValueCollection
+        Public Machine As Configuration.Internal.IInternalConfigSystem
+
+        Public Function GetSection(ByVal configKey As String) As Object Implements Configuration.Internal.IInternalConfigSystem.GetSection
+            Return If(configKey = "appSettings", AppSettings, Machine.GetSection(configKey))
+        End Function
+
+        Public Sub RefreshConfig(ByVal sectionName As String) Implements Configuration.Internal.IInternalConfigSystem.RefreshConfig
+        End Sub
+
+        Public ReadOnly Property SupportsUserConfig As Boolean Implements Configuration.Internal.IInternalConfigSystem.SupportsUserConfig
+            Get
+                Return False
+            End Get
+        End Property
+    End Class
+
     ''' <summary>Deletes the database, so the next DBFUNCTIONS call makes it anew from GRlist.sql.</summary>
     Public Sub FreshDatabase()
         File.Delete(RESUMERATER.DACONNECTION.apathfinder & "GRlist.mdb")
