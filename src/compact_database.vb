@@ -129,9 +129,9 @@ Public Class compact_database
     Public Shared Sub Compact(ByVal fileName As String)
         Dim connectionString As String = "Provider=Microsoft.Jet.OLEDB.4.0;" & _
             "Jet OLEDB:Database Password=YOUR_DB_PASSWORD;Data Source=" & fileName
-        ' This is late-bound COM through the JRO ProgID. If that ProgID is not registered,
-        ' GetTypeFromProgID returns Nothing and CreateInstance throws.
-        Dim jetEngine As Object = Activator.CreateInstance(Type.GetTypeFromProgID("JRO.JetEngine"))
+        ' This is late-bound through the JRO ProgID: CreateObject makes the registered COM class, or the
+        ' program's own class marked with that ProgID, and throws if there is neither.
+        Dim jetEngine As Object = CreateObject("JRO.JetEngine")
         ' The destination is the whole connection string plus ".tmp". This works only because Data
         ' Source is the last setting; if it moved earlier, ".tmp" would attach to a different
         ' setting instead of the file name.
@@ -143,7 +143,7 @@ Public Class compact_database
         ' lines are skipped and the original file stays as it was.
         System.IO.File.Delete(fileName)
         System.IO.File.Move(fileName + ".tmp", fileName)
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(jetEngine)
+        If System.Runtime.InteropServices.Marshal.IsComObject(jetEngine) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(jetEngine)
         jetEngine = Nothing
     End Sub
 
@@ -198,7 +198,7 @@ Public Class compact_database
                 ' Button4 and Button5 read and write the same index.
                 If colNdx = 3 Then
                     dataColumn = dataTable.Columns(colNdx)
-                    dataGridBoolColn = New DataGridBoolColumn
+                    dataGridBoolColn = New FormattableCheckBoxColumn
                     dataGridBoolColn.HeaderText = dataColumn.ColumnName
                     dataGridBoolColn.MappingName = dataColumn.ColumnName
                     dataGridBoolColn.ReadOnly = False
@@ -651,7 +651,7 @@ Public Class compact_database
         lstNonIT.Visible = True
     End Sub
 
-    Private Sub RDBSAVED_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RDBSAVED_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RDBSAVED.CheckedChanged
 
 
         If RDBSAVED.Checked = True Then

@@ -136,7 +136,7 @@ Partial Public Class readResumes
                         ' BASENAME is the file name without its last extension, with inner dots
                         ' kept: "C:\cv\john.smith.doc" gives "john.smith".
                         Dim STRNAME() As String
-                        STRNAME = FILEPATH1.Split("\")
+                        STRNAME = FILEPATH1.Split(Path.DirectorySeparatorChar)
                         BASENAME = STRNAME(STRNAME.Length - 1).ToString.Trim
                         STRNAME = Nothing
                         STRNAME = BASENAME.Split(".")

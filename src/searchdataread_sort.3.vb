@@ -122,7 +122,7 @@ Partial Public Class searchdataread_sort
 
                 If numColumns = 3 Then
                     thisColumn = dt.Columns(numColumns)
-                    chkbx = New DataGridBoolColumn
+                    chkbx = New FormattableCheckBoxColumn
                     chkbx.HeaderText = thisColumn.Caption
 
                     chkbx.MappingName = thisColumn.ColumnName

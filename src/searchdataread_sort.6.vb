@@ -154,7 +154,7 @@ Partial Public Class searchdataread_sort
                             End If
                         End If
                         ADHIC = DACONNECTION.apathfinder
-                        arrfilename = filename.Split("\")
+                        arrfilename = filename.Split(System.IO.Path.DirectorySeparatorChar)
                         newfilenm = arrfilename(arrfilename.Length - 1).ToString.Trim
                         arrfilename = Nothing
                         arrfilename = newfilenm.Split(".")
