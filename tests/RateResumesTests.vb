@@ -1,5 +1,5 @@
 Public Class RateResumesTests
-    Private Function ResumeFolder() As String
+    Public Shared Function ResumeFolder() As String
         Dim folder As String = Path.Combine(Path.GetTempPath(), "rr-" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(Path.Combine(folder, "sub"))
         File.WriteAllText(Path.Combine(folder, "all.txt"), "Ann" & vbCrLf & " ann@mail.com SQL, Oracle, PL/SQL, indexing, backup")
@@ -33,6 +33,67 @@ Public Class RateResumesTests
         Assert.Equal("bob@corp.com", form.DataGrid1(1, 4))
         Assert.Equal("3", form.txtCounter.Text)
         Assert.Equal(1, New RESUMERATER.DBFUNCTIONS().SEARCHDATA_SELECT_ALL().Tables(0).Rows.Count)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub BandButtonsFilterByScore()
+        FreshDatabase()
+        Dim form = RateFolder(ResumeFolder())
+        Dim counts As New List(Of Integer)
+        For Each band As String In {"btnExcellent_Click", "btnGood_Click", "btnAverage_Click", "btnPoor_Click", "btnAll_Click"}
+            Run(form, band)
+            counts.Add(CType(form.DataGrid1.DataSource, DataView).Count)
+        Next
+        Assert.Equal({1, 0, 1, 1, 3}, counts.ToArray)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ReIndexScoresTheShareOfListedKeywordsFound()
+        FreshDatabase()
+        Dim form = RateFolder(ResumeFolder())
+        Run(form, "BTNCUSTOM_Click")
+        form.ListBox2.DataSource = New ArrayList From {"BACKUP", "ORACLE", "PERL"}
+        Run(form, "btnReIndex_Click")
+        Assert.Equal({67, 33, 33}, Enumerable.Range(0, 3).Select(Function(r) CInt(form.DataGrid1(r, 2))).ToArray)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub EmailAndCommentEditsAreCheckedAndKeptOnTheirRow()
+        FreshDatabase()
+        Dim form = RateFolder(ResumeFolder())
+        SetField(form, "ROWNO", 1)
+        SetField(form, "COLNO", 4)
+        form.txtEmailEditText.Text = "no address"
+        Run(form, "btnEmailEditSave_Click")
+        Assert.Contains("Please enter Valid Email", Messages.Single)
+        form.txtEmailEditText.Text = "robert@corp.com"
+        Run(form, "btnEmailEditSave_Click")
+        Assert.Equal({"ann@mail.com", "robert@corp.com", "cy@deep.com"}, Enumerable.Range(0, 3).Select(Function(r) CStr(form.DataGrid1(r, 4))).ToArray)
+        SetField(form, "COLNO", 6)
+        form.TextBox1.Text = New String("x"c, 500)
+        Run(form, "Button3_Click")
+        Assert.Contains("500 characters", Messages.Single)
+        form.TextBox1.Text = "call on Monday"
+        Run(form, "Button3_Click")
+        Assert.Equal("call on Monday", form.DataGrid1(1, 6))
+        Run(form, "btnInterview_Click")
+        Assert.Contains("First Tag few", Messages.Single)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CounterAtTenThousandStopsNewRatings()
+        FreshDatabase()
+        Call New RESUMERATER.DBFUNCTIONS().UPDATE_RESUME_COUNTER(10000)
+        Dim form = Shown(New RESUMERATER.readResumes)
+        form.rdbnonit.Checked = True
+        Run(form, "btnOpen_Click")
+        Assert.False(form.btnFiles.Visible Or form.btnfolder.Visible)
+        Assert.True(form.pnlResumeProcessedConter.Visible)
+        Assert.Equal("10000", form.txtResumeProcessedCounter.Text)
         form.Close()
     End Sub
 End Class

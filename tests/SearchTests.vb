@@ -1,0 +1,63 @@
+Public Class SearchTests
+    ''' <summary>Rates a folder, tags its best resume and saves the search under a name.</summary>
+    Public Shared Function SavedSearch(ByVal name As String) As RESUMERATER.readResumes
+        Dim form = RateResumesTests.RateFolder(RateResumesTests.ResumeFolder())
+        form.DataGrid1(0, 5) = True
+        Run(form, "BTNUPDATESEARCH_Click")
+        form.txtSearchName.Text = name
+        Run(form, "btnSaveSearchName_Click")
+        Return form
+    End Function
+
+    <Fact>
+    Public Sub SavedSearchIsListedAndItsResumesComeBackRanked()
+        FreshDatabase()
+        SavedSearch("shortlist").Close()
+        Assert.Contains("SEARCH SAVED SUCCESSFULLY", Messages.Single)
+        Dim search = Shown(New RESUMERATER.searchdataread_sort)
+        Assert.Equal(1, CType(search.DataGrid1.DataSource, DataTable).Rows.Count)
+        Run(search, "btngetdata_Click")
+        Assert.Contains("PLEASE SELECT A SEARCH", Messages.Single)
+        search.DataGrid1(0, 3) = True
+        Run(search, "btngetdata_Click")
+        Assert.Empty(Messages)
+        Assert.Equal({100, 54, 8}, Enumerable.Range(0, 3).Select(Function(r) CInt(search.DataGrid2(r, 2))).ToArray)
+        Assert.Equal({True, False, False}, Enumerable.Range(0, 3).Select(Function(r) CBool(search.DataGrid2(r, 5))).ToArray)
+        Assert.Equal("ann@mail.com", search.DataGrid2(0, 4))
+        search.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SearchNameMustBeGivenAndNew()
+        FreshDatabase()
+        SavedSearch("shortlist").Close()
+        Dim form = SavedSearch("")
+        Assert.Contains("PLEASE ENTER SEARCH NAME", Messages.Single)
+        Run(form, "BTNUPDATESEARCH_Click")
+        form.txtSearchName.Text = " Shortlist "
+        Run(form, "btnSaveSearchName_Click")
+        Assert.Contains("YOU ALREADY HAVE ASSIGNED THIS SEARCHNAME", Messages.Single)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub DeletingTickedSearchesCompactsTheDatabase()
+        FreshDatabase()
+        Dim db As New RESUMERATER.DBFUNCTIONS
+        For i As Integer = 1 To 20
+            db.INSERT_INTO_SEARCHDATA("<NewDataSet>" & New String("x"c, 20000) & "</NewDataSet>", Now.ToString, 1)
+        Next
+        Dim file As String = RESUMERATER.DACONNECTION.apathfinder & "GRlist.mdb"
+        Dim sizeBefore As Long = New FileInfo(file).Length
+        Dim admin = Shown(New RESUMERATER.compact_database)
+        Run(admin, "Button2_Click")
+        Assert.Contains("PLEASE SELECT ONLY/ANY ONE", Messages.Single)
+        Run(admin, "Button4_Click")
+        Run(admin, "Button2_Click")
+        Assert.Contains("SELECTED SEARCHES DELETED SUCCESSFULLY.", Messages.Last)
+        Assert.Equal(0, db.SEARCHDATA_SELECT_ALL().Tables(0).Rows.Count)
+        Assert.Equal(0, CType(admin.DataGrid1.DataSource, DataTable).Rows.Count)
+        Assert.True(New FileInfo(file).Length < sizeBefore / 10)
+        admin.Close()
+    End Sub
+End Class
