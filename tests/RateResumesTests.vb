@@ -4,7 +4,7 @@ Public Class RateResumesTests
         Directory.CreateDirectory(Path.Combine(folder, "sub"))
         File.WriteAllText(Path.Combine(folder, "all.txt"), "Ann" & vbCrLf & " ann@mail.com SQL, Oracle, PL/SQL, indexing, backup")
         File.WriteAllText(Path.Combine(folder, "some.html"), "<p>Bob bob@corp.com</p><p>SQL and ORACLE</p>")
-        File.WriteAllText(Path.Combine(folder, "sub", "deep.rtf"), "Cy cy@deep.com backup")
+        File.WriteAllText(Path.Combine(folder, "sub", "deep.rtf"), "{\rtf1\ansi Cy cy@deep.com\par backup\par}")
         File.WriteAllText(Path.Combine(folder, "empty.txt"), "")
         File.WriteAllText(Path.Combine(folder, "skip.pdf"), "SQL")
         Return folder
