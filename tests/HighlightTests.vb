@@ -14,7 +14,8 @@ Public Class HighlightTests
             If File.Exists(opened) AndAlso File.ReadAllText(opened).Contains(name) Then Exit For
             Threading.Thread.Sleep(100)
         Next
-        Assert.Contains("IEXPLORE " & RESUMERATER.DACONNECTION.apathfinder & "HIGHLIGHTEDRESUME\" & name, File.ReadAllText(opened))
+        ' Mono's argument parsing takes the backslash before the file name as an escape.
+        Assert.Contains("IEXPLORE " & RESUMERATER.DACONNECTION.apathfinder & "HIGHLIGHTEDRESUME" & name, File.ReadAllText(opened))
         Return File.ReadAllText(copy)
     End Function
 
