@@ -196,9 +196,10 @@ Partial Public Class readResumes
                     ' Markup tags are replaced with a space rather than removed, so words on
                     ' either side of a tag do not join.
                     filetext = System.Text.RegularExpressions.Regex.Replace(filetext, "<(.|\n)*?>", " ")
-                    filetext = System.Text.RegularExpressions.Regex.Replace(filetext, "\n|\b|\t|\r|" & ChrW(21) & "|\*|[(]|", "")
-                    ' Only the first address found is kept for each resume.
+                    ' Only the first address found is kept for each resume. It is taken before line
+                    ' breaks are removed, so an address does not run into the next line's text.
                     email = ExtractEmailAddressesFromString(filetext)
+                    filetext = System.Text.RegularExpressions.Regex.Replace(filetext, "\n|\b|\t|\r|" & ChrW(21) & "|\*|[(]|", "")
                     Dim row As DataRow = table1.NewRow
                     row("SNO") = R + 1
                     row("EMAIL") = email

@@ -2,7 +2,7 @@ Public Class RateResumesTests
     Public Shared Function ResumeFolder() As String
         Dim folder As String = Path.Combine(Path.GetTempPath(), "rr-" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(Path.Combine(folder, "sub"))
-        File.WriteAllText(Path.Combine(folder, "all.txt"), "Ann" & vbCrLf & " ann@mail.com SQL, Oracle, PL/SQL, indexing, backup")
+        File.WriteAllText(Path.Combine(folder, "all.txt"), "Ann" & vbCrLf & "ann@mail.com" & vbCrLf & "SQL, Oracle, PL/SQL, indexing, backup")
         File.WriteAllText(Path.Combine(folder, "some.html"), "<p>Bob bob@corp.com</p><p>SQL and ORACLE</p>")
         File.WriteAllText(Path.Combine(folder, "sub", "deep.rtf"), "{\rtf1\ansi Cy cy@deep.com\par backup\par}")
         File.WriteAllText(Path.Combine(folder, "empty.txt"), "")
