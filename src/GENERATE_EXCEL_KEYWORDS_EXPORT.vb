@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>
 ''' Saves a customised keyword list as an .xls: the function name heads column A of Sheet1 and the
 ''' keywords follow, one a row, so that the import reads them back from [Sheet1$].
@@ -11,8 +9,8 @@ Public Class GENERATE_EXCEL_KEYWORDS_EXPORT
 
     Sub GENERATE_EXCEL(ByVal KEYWORDS As ArrayList, ByVal ROLE As String, ByVal FILENAME As String)
         Try
-            If File.Exists(FILENAME) = True Then
-                File.Delete(FILENAME)
+            If IO.File.Exists(FILENAME) = True Then
+                IO.File.Delete(FILENAME)
             End If
         Catch ex As Exception
             MessageBox.Show("PLEASE CLOSE EXISTING EXCEL FILE", "CLOSE EXCEL FILE", MessageBoxButtons.OK, MessageBoxIcon.Warning)

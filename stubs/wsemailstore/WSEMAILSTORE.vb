@@ -3,11 +3,6 @@
 ' WSEMAILSTORE setting points there). It answers the proxy's four operations. checkVersion and
 ' getLatestLists serve the version and the lists from lists.xml beside it. The counter reset is the
 ' program's usage limit, so insertgrstore and insertgrstore_ARRAYLIST always answer False.
-Imports System.Data
-Imports System.IO
-Imports System.Net
-Imports System.Xml
-Imports System.Xml.Serialization
 
 Module WSEMAILSTORE
     Private Const SERVICENAMESPACE As String = "http://192.168.2.2/GRWEBSERVICE"
