@@ -8,19 +8,24 @@ Public Class HighlightTests
         Environment.SetEnvironmentVariable("RESUMERATER_OPENED", opened)
     End Sub
 
-    Private Function Highlighted(ByVal name As String) As String
-        Dim copy As String = RESUMERATER.DACONNECTION.apathfinder & "HIGHLIGHTEDRESUME" & Path.DirectorySeparatorChar & name
+    ''' <summary>Waits for a stand-in to record the expected text, and returns all they recorded.</summary>
+    Private Function Recorded(ByVal expected As String) As String
         For tries As Integer = 1 To 50
-            If File.Exists(opened) AndAlso File.ReadAllText(opened).Contains(name) Then Exit For
+            If File.Exists(opened) AndAlso File.ReadAllText(opened).Contains(expected) Then Exit For
             Threading.Thread.Sleep(100)
         Next
+        Return If(File.Exists(opened), File.ReadAllText(opened), "")
+    End Function
+
+    Private Function Highlighted(ByVal name As String) As String
         ' Mono's argument parsing takes the backslash before the file name as an escape.
-        Assert.Contains("IEXPLORE " & RESUMERATER.DACONNECTION.apathfinder & "HIGHLIGHTEDRESUME" & name, File.ReadAllText(opened))
-        Return File.ReadAllText(copy)
+        Dim copy As String = RESUMERATER.DACONNECTION.apathfinder & "HIGHLIGHTEDRESUME"
+        Assert.Contains("IEXPLORE " & copy & name, Recorded(copy & name))
+        Return File.ReadAllText(copy & Path.DirectorySeparatorChar & name)
     End Function
 
     <Fact>
-    Public Sub RatedTextResumeIsWrittenWithKeywordLinks()
+    Public Sub RatedTextResumeOpensAndIsWrittenWithKeywordLinks()
         FreshDatabase()
         Dim form = RateResumesTests.RateFolder(RateResumesTests.ResumeFolder())
         Run(form, "btnHighlightd_Click")
@@ -30,6 +35,8 @@ Public Class HighlightTests
         Dim page As String = Highlighted("all.HTML")
         Assert.Contains("wiki/ORACLE""target =_blank><b><i><font color=red>ORACLE</font>", page)
         Assert.Contains("<font color=red>PL/SQL</font>", page)
+        Run(form, "Button1_Click")
+        Assert.Contains("NOTEPAD " & CStr(form.DataGrid1(0, 3)), Recorded("NOTEPAD"))
         form.Close()
     End Sub
 
