@@ -68,6 +68,8 @@ Public Class frmpolleticks
     End Sub
 
     Private Sub rdbnonit_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdbnonit.CheckedChanged, rdbit.CheckedChanged
+        ' Switching raises this for both buttons; the keywords are loaded once, for the one ticked.
+        If Not CType(sender, RadioButton).Checked Then Exit Sub
         lstNONIT.Visible = rdbnonit.Checked
         lstIT.Visible = rdbit.Checked
         LoadKeywords(If(rdbit.Checked, lstIT, lstNONIT))
