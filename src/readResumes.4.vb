@@ -197,9 +197,11 @@ Partial Public Class readResumes
                     ' either side of a tag do not join.
                     filetext = System.Text.RegularExpressions.Regex.Replace(filetext, "<(.|\n)*?>", " ")
                     ' Only the first address found is kept for each resume. It is taken before line
-                    ' breaks are removed, so an address does not run into the next line's text.
+                    ' breaks and tabs become spaces, so an address does not run into the next line's text.
                     email = ExtractEmailAddressesFromString(filetext)
-                    filetext = System.Text.RegularExpressions.Regex.Replace(filetext, "\n|\b|\t|\r|" & ChrW(21) & "|\*|[(]|", "")
+                    ' Line breaks and tabs become spaces, so words on either side stay apart; the
+                    ' other characters of the pattern are removed.
+                    filetext = System.Text.RegularExpressions.Regex.Replace(System.Text.RegularExpressions.Regex.Replace(filetext, "\n|\t|\r", " "), "\b|" & ChrW(21) & "|\*|[(]|", "")
                     Dim row As DataRow = table1.NewRow
                     row("SNO") = R + 1
                     row("EMAIL") = email
@@ -357,10 +359,11 @@ Partial Public Class readResumes
             Dim c As Integer = dsnonit.Tables(0).Rows.Count
             For i As Integer = 0 To c - 1
                 Dim strkeywd As String = dsnonit.Tables(0).Rows(i).Item("KEYWORDNM")
-                ' Keywords match as whole words, case-insensitively. Regex.Escape makes characters
-                ' in a keyword match literally.
+                ' Keywords match as whole words, case-insensitively: no letter, digit or underscore
+                ' may stand right before or after them. Regex.Escape makes characters in a keyword
+                ' match literally, so "C#" matches and "Java" does not match inside "JavaScript".
                 Dim match As Boolean = _
-                    Regex.IsMatch(strTEXT, "\b(" + Regex.Escape(strkeywd) + ")\b", _
+                    Regex.IsMatch(strTEXT, "(?<!\w)(" + Regex.Escape(strkeywd) + ")(?!\w)", _
                     RegexOptions.IgnoreCase)
                 If match = True Then
                     If (output = "") Then
@@ -375,7 +378,7 @@ Partial Public Class readResumes
             For i As Integer = 0 To c - 1
                 Dim strkeywd As String = dsit.Tables(0).Rows(i).Item("KEYWORDNM")
                 Dim match As Boolean = _
-                    Regex.IsMatch(strTEXT, "\b(" + Regex.Escape(strkeywd) + ")\b", _
+                    Regex.IsMatch(strTEXT, "(?<!\w)(" + Regex.Escape(strkeywd) + ")(?!\w)", _
                     RegexOptions.IgnoreCase)
                 If match = True Then
                     If (output = "") Then

@@ -76,9 +76,9 @@ Partial Public Class readResumes
                 ' The lazy pattern with (.|\n) removes each tag, even one spanning lines. It
                 ' leaves a space so words on either side of a tag do not run together.
                 temp = Regex.Replace(readtext, "<(.|\n)*?>", " ")
-                ' Drops line breaks, tabs, asterisks and opening parentheses before keyword
-                ' matching.
-                temp = Regex.Replace(temp, "\n|\b|\t|\r|" & Chr(21) & "|\*|[(]|", "")
+                ' Turns line breaks and tabs into spaces, so words on either side stay apart, and
+                ' drops asterisks and opening parentheses before keyword matching.
+                temp = Regex.Replace(Regex.Replace(temp, "\n|\t|\r", " "), "\b|" & Chr(21) & "|\*|[(]|", "")
                 Dim ReIndexed As Decimal
                 If ListBox2.Items.Count <> 0 Then
                     ReIndexed = ReindexAsPerKeywords(temp, ARRLISTKEYWORDS)
@@ -114,10 +114,10 @@ Partial Public Class readResumes
         Dim rating As Decimal
         If arrkeywords.Count <> 0 Then
             For ctr = 0 To arrkeywords.Count - 1
-                ' Regex.Escape makes keywords such as "C#" or "VB.NET" match literally. The \b
-                ' boundaries keep "Java" from matching inside "JavaScript", and the match ignores
-                ' case.
-                If Regex.IsMatch(readtext, "\b(" & Regex.Escape(arrkeywords(ctr).ToString.Trim) & ")\b", RegexOptions.IgnoreCase) = True Then
+                ' Regex.Escape makes keywords such as "C#" or "VB.NET" match literally. No letter,
+                ' digit or underscore may stand right before or after the keyword, which keeps
+                ' "Java" from matching inside "JavaScript", and the match ignores case.
+                If Regex.IsMatch(readtext, "(?<!\w)(" & Regex.Escape(arrkeywords(ctr).ToString.Trim) & ")(?!\w)", RegexOptions.IgnoreCase) = True Then
                     ctrmatch += 1
                 End If
             Next

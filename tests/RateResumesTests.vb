@@ -2,7 +2,8 @@ Public Class RateResumesTests
     Public Shared Function ResumeFolder() As String
         Dim folder As String = Path.Combine(Path.GetTempPath(), "rr-" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(Path.Combine(folder, "sub"))
-        File.WriteAllText(Path.Combine(folder, "all.txt"), "Ann" & vbCrLf & "ann@mail.com" & vbCrLf & "SQL, Oracle, PL/SQL, indexing, backup")
+        ' Unix line ends, with ORACLE ending a line.
+        File.WriteAllText(Path.Combine(folder, "all.txt"), "Ann" & vbLf & "ann@mail.com" & vbLf & "SQL, Oracle" & vbLf & "PL/SQL, indexing, backup")
         File.WriteAllText(Path.Combine(folder, "some.html"), "<p>Bob bob@corp.com</p><p>SQL and ORACLE</p>")
         File.WriteAllText(Path.Combine(folder, "sub", "deep.rtf"), "{\rtf1\ansi Cy cy@deep.com\par backup\par}")
         File.WriteAllText(Path.Combine(folder, "empty.txt"), "")
@@ -10,11 +11,11 @@ Public Class RateResumesTests
         Return folder
     End Function
 
-    ''' <summary>Choose IT, the DATABASE skill, OPEN and FOLDER, as a user does.</summary>
-    Public Shared Function RateFolder(ByVal folder As String) As RESUMERATER.readResumes
+    ''' <summary>Choose IT, the skill (DATABASE unless given), OPEN and FOLDER, as a user does.</summary>
+    Public Shared Function RateFolder(ByVal folder As String, Optional ByVal skill As String = "DATABASE") As RESUMERATER.readResumes
         Dim form = Shown(New RESUMERATER.readResumes)
         form.rdbit.Checked = True
-        form.lstIT.SelectedIndex = form.lstIT.FindStringExact("DATABASE")
+        form.lstIT.SelectedIndex = form.lstIT.FindStringExact(skill)
         Run(form, "btnOpen_Click")
         Run(form, "btnfolder_Click", chosenPath:=folder)
         Return form
@@ -33,6 +34,19 @@ Public Class RateResumesTests
         Assert.Equal("bob@corp.com", form.DataGrid1(1, 4))
         Assert.Equal("3", form.txtCounter.Text)
         Assert.Equal(1, New RESUMERATER.DBFUNCTIONS().SEARCHDATA_SELECT_ALL().Tables(0).Rows.Count)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub KeywordsEndingInASignMatchButNotInsideLongerWords()
+        FreshDatabase()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "rr-" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(folder)
+        File.WriteAllText(Path.Combine(folder, "all.txt"), "C#, VB.NET" & vbLf & "ASP.NET (ADO.NET), SQL Server")
+        File.WriteAllText(Path.Combine(folder, "inside.txt"), "MySQL Server, ASP.NETCore, C#")
+        Dim form = RateFolder(folder, "DOTNET")
+        ' DOTNET weighs 15: VB.NET 4, C# 4, ASP.NET 3, ADO.NET 2, SQL SERVER 2.
+        Assert.Equal({100, 27}, Enumerable.Range(0, 2).Select(Function(r) CInt(form.DataGrid1(r, 2))).ToArray)
         form.Close()
     End Sub
 
