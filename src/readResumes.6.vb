@@ -269,7 +269,7 @@ Partial Public Class readResumes
 
                                     Next
                                 End If
-                                FILEPATH2 = FILEPATH & "HIGHLIGHTEDRESUME\" & BASENAME & ".html"
+                                FILEPATH2 = FILEPATH & "HIGHLIGHTEDRESUME" & Path.DirectorySeparatorChar & BASENAME & ".html"
                                 ' An earlier highlighted copy of the same résumé is overwritten.
                                 If File.Exists(FILEPATH2) Then File.Delete(FILEPATH2)
                                 Dim sw As StreamWriter = File.CreateText(FILEPATH2)
@@ -359,7 +359,7 @@ Partial Public Class readResumes
                             End If
 
 
-                            FILEPATH2 = FILEPATH & "HIGHLIGHTEDRESUME\" & BASENAME & "." & PhotoName
+                            FILEPATH2 = FILEPATH & "HIGHLIGHTEDRESUME" & Path.DirectorySeparatorChar & BASENAME & "." & PhotoName
 
                             If File.Exists(FILEPATH2) Then File.Delete(FILEPATH2)
                             Dim sw As StreamWriter = File.CreateText(FILEPATH2)

@@ -314,7 +314,7 @@ Partial Public Class searchdataread_sort
                                     Next
                                 End If
 
-                                newfilenm = ADHIC + "HIGHLIGHTEDRESUME\" + newfilenm + ".html"
+                                newfilenm = ADHIC + "HIGHLIGHTEDRESUME" + System.IO.Path.DirectorySeparatorChar + newfilenm + ".html"
 
                                 If System.IO.File.Exists(newfilenm) Then
                                     System.IO.File.Delete(newfilenm)
@@ -433,7 +433,7 @@ Partial Public Class searchdataread_sort
                             ' Text resumes now carry <br> and link markup, so they are saved as
                             ' .HTML. Other extensions are kept in upper case, e.g. ".HTM".
                             If Mode = "TXT" Then Mode = "HTML"
-                            newfilenm = ADHIC + "HIGHLIGHTEDRESUME\" + newfilenm + "." + Mode
+                            newfilenm = ADHIC + "HIGHLIGHTEDRESUME" + System.IO.Path.DirectorySeparatorChar + newfilenm + "." + Mode
 
                             If System.IO.File.Exists(newfilenm) Then
                                 System.IO.File.Delete(newfilenm)

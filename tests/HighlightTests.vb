@@ -18,10 +18,9 @@ Public Class HighlightTests
     End Function
 
     Private Function Highlighted(ByVal name As String) As String
-        ' Mono's argument parsing takes the backslash before the file name as an escape.
-        Dim copy As String = RESUMERATER.DACONNECTION.apathfinder & "HIGHLIGHTEDRESUME"
-        Assert.Contains("IEXPLORE " & copy & name, Recorded(copy & name))
-        Return File.ReadAllText(copy & Path.DirectorySeparatorChar & name)
+        Dim copy As String = RESUMERATER.DACONNECTION.apathfinder & "HIGHLIGHTEDRESUME" & Path.DirectorySeparatorChar & name
+        Assert.Contains("IEXPLORE " & copy, Recorded(copy))
+        Return File.ReadAllText(copy)
     End Function
 
     <Fact>
