@@ -37,13 +37,19 @@ Public Class FormattableCheckBoxColumn
     Public Event SetCellFormat As FormatCellEventHandler
 
     ''' <summary>
-    ''' Stores the tick as given and at once, so that the grid's table holds it. Mono's
-    ''' DataGridBoolColumn would store a value equal to NullValue as DBNull (the files set NullValue to
-    ''' True), and its grid leaves the current row's edit pending.
+    ''' Stores the tick as given and at once, so that the grid's table holds it, and redraws the column
+    ''' from the table. Mono's DataGridBoolColumn would store a value equal to NullValue as DBNull (the
+    ''' files set NullValue to True), its grid leaves the current row's edit pending, and it paints the
+    ''' row it edits (row 0 before any edit) from the tick it read when that edit began: that edit is
+    ''' dropped here, and begins again from the stored tick when the row holds the grid's current cell.
     ''' </summary>
     Protected Overrides Sub SetColumnValueAtRow(ByVal source As CurrencyManager, ByVal rowNum As Integer, ByVal value As Object)
         PropertyDescriptor.SetValue(source.List(rowNum), value)
         If rowNum = source.Position Then source.EndCurrentEdit()
+        Abort(rowNum)
+        Dim current As DataGridCell = DataGridTableStyle.DataGrid.CurrentCell
+        If current.RowNumber = rowNum AndAlso current.ColumnNumber = DataGridTableStyle.GridColumnStyles.IndexOf(Me) Then Edit(source, rowNum, Rectangle.Empty, False)
+        Invalidate()
     End Sub
 
     Protected Overloads Overrides Sub Paint(ByVal g As Graphics, ByVal bounds As Rectangle, ByVal source As CurrencyManager, ByVal rowNum As Integer, ByVal backBrush As Brush, ByVal foreBrush As Brush, ByVal alignToRight As Boolean)

@@ -60,4 +60,32 @@ Public Class SearchTests
         Assert.True(New FileInfo(file).Length < sizeBefore / 10)
         admin.Close()
     End Sub
+
+    ''' <summary>The dark pixels, such as a tick's, in the first two rows' tick cells as the grid draws them.</summary>
+    Private Shared Function DrawnTicks(ByVal grid As DataGrid) As Integer()
+        Using picture As New Drawing.Bitmap(grid.Width, grid.Height)
+            grid.DrawToBitmap(picture, New Drawing.Rectangle(Drawing.Point.Empty, grid.Size))
+            Return Enumerable.Range(0, 2).Select(Function(r)
+                                                     Dim cell = grid.GetCellBounds(r, 3)
+                                                     Return Enumerable.Range(0, cell.Width * cell.Height).Count(Function(p) picture.GetPixel(cell.X + p Mod cell.Width, cell.Y + p \ cell.Width).GetBrightness < 0.2)
+                                                 End Function).ToArray
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub SelectAllAndDeselectAllDrawEveryTick()
+        FreshDatabase()
+        Dim db As New RESUMERATER.DBFUNCTIONS
+        db.INSERT_INTO_SEARCHDATA("<NewDataSet />", Now.ToString, 1)
+        db.INSERT_INTO_SEARCHDATA("<NewDataSet />", Now.ToString, 1)
+        Dim admin = Shown(New RESUMERATER.compact_database)
+        Run(admin, "btnConsultant_Click")
+        Dim cleared = DrawnTicks(admin.DataGrid1)
+        Run(admin, "Button4_Click")
+        Dim ticked = DrawnTicks(admin.DataGrid1)
+        Assert.True(ticked(0) > cleared(0) AndAlso ticked(1) > cleared(1))
+        Run(admin, "Button5_Click")
+        Assert.Equal(cleared, DrawnTicks(admin.DataGrid1))
+        admin.Close()
+    End Sub
 End Class
