@@ -464,7 +464,7 @@ Partial Public Class readResumes
 
             arr = EMAILIDS.Split(",")
             toid = arr(0)
-            bccid = EMAILIDS.Replace(toid, "")
+            bccid = EMAILIDS.Substring(toid.Length)
             If bccid <> "" Then
                 bccid = bccid.Substring(1, bccid.Length() - 1)
             End If
