@@ -213,7 +213,7 @@ lab:
                     'code for text files display
                     If fileExt = "TXT" Then
                         Try
-                            System.Diagnostics.Process.Start("NOTEPAD.exe", fullfile)
+                            System.Diagnostics.Process.Start("NOTEPAD.exe", """" & fullfile & """")
                         Catch ex As Exception
                             MessageBox.Show("File NOT FOUND", "CAN'T OPEN", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         End Try
@@ -221,7 +221,7 @@ lab:
                     'code to display HTML file
                     If fileExt = "HTML" Then
                         Try
-                            System.Diagnostics.Process.Start("IEXPLORE.exe", fullfile)
+                            System.Diagnostics.Process.Start("IEXPLORE.exe", """" & fullfile & """")
                         Catch ex As Exception
                             MessageBox.Show("File NOT FOUND", "CAN'T OPEN", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         End Try
@@ -229,7 +229,7 @@ lab:
                     'code to display HTM file
                     If fileExt = "HTM" Then
                         Try
-                            System.Diagnostics.Process.Start("IEXPLORE.exe", fullfile)
+                            System.Diagnostics.Process.Start("IEXPLORE.exe", """" & fullfile & """")
                         Catch ex As Exception
                             MessageBox.Show("File NOT FOUND", "CAN'T OPEN", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         End Try
@@ -307,7 +307,7 @@ LABEL1:
                     ' The grid stays disabled while the comment panel is open, so the edited row
                     ' cannot change under the text box.
                     DataGrid1.Enabled = False
-                    TextBox1.Text = CType(DataGrid1.Item(ROWNUM, COLNUM), String)
+                    TextBox1.Text = DataGrid1.Item(ROWNUM, COLNUM).ToString
                     TextBox1.Focus()
                 End If
             End If
@@ -316,7 +316,7 @@ LABEL1:
                     pnlEmailIdEdit.Visible = True
                     ' As with comments, the grid is disabled while the e-mail panel is open.
                     DataGrid1.Enabled = False
-                    txtEmailEditText.Text = CType(DataGrid1.Item(ROWNUM, COLNUM), String)
+                    txtEmailEditText.Text = DataGrid1.Item(ROWNUM, COLNUM).ToString
                     txtEmailEditText.Focus()
                 End If
             End If
@@ -332,15 +332,13 @@ LABEL1:
         Dim dssearchname As DataSet = New DataSet
         ' The query for SEARCHID must return a row, because row 0 is read without a check.
         dssearchname = objdbfunctions.SEARCHDATA_SELECT_SPECIFIC_searchname(SEARCHID)
-        If IsDBNull(dssearchname.Tables(0).Rows(0).Item("SEARCHNAME")) Then
-            ' SEARCHFLAG 1 means the search has no name yet and the user must type one. SEARCHFLAG
-            ' 0 means the stored name is shown read-only.
+        If IsDBNull(dssearchname.Tables(0).Rows(0).Item("SEARCHNAME")) OrElse CType(dssearchname.Tables(0).Rows(0).Item("SEARCHNAME"), String) = "" Then
+            ' SEARCHFLAG 1 means the search has no name yet (none or an empty one) and the user
+            ' must type one. SEARCHFLAG 0 means the stored name is shown read-only.
             SEARCHFLAG = 1
             Label1.Text = "ENTER SEACRH NAME"
             txtSearchName.ReadOnly = False
         Else
-            ' An empty stored name matches neither branch, so SEARCHFLAG and the text box keep
-            ' their earlier values.
             If CType(dssearchname.Tables(0).Rows(0).Item("SEARCHNAME"), String) <> "" Then
                 Dim strsearch As String
                 strsearch = dssearchname.Tables(0).Rows(0).Item("SEARCHNAME")

@@ -205,9 +205,9 @@ Public Class compact_database
                     dataGridBoolColn.NullValue = True
                     dataGridBoolColn.AllowNull = False
 
-                    headerWidth = dataGridGraphics.MeasureString(dataGridTextColumn.HeaderText, dataGrid.Font).Width
+                    headerWidth = dataGridGraphics.MeasureString(dataGridBoolColn.HeaderText, dataGrid.Font).Width
 
-                    dataGridTextColumn.Width = headerWidth + 4
+                    dataGridBoolColn.Width = headerWidth + 4
 
                     dataGridTableStyle.GridColumnStyles.Add(dataGridBoolColn)
 
@@ -226,7 +226,7 @@ Public Class compact_database
 
                     For rowNdx = 0 To nRowsToScan - 1
                         dataRow = dataTable.Rows(rowNdx)
-                        If dataRow(dataColumn.ColumnName) <> Nothing Then
+                        If dataRow(dataColumn.ColumnName).ToString <> Nothing Then
                             columnWidth = dataGridGraphics.MeasureString(dataRow.ItemArray(colNdx).ToString, dataGrid.Font).Width
                             headerWidth = Math.Max(headerWidth, columnWidth)
                         End If
@@ -680,7 +680,9 @@ Public Class compact_database
 
 
     Private Sub CHKNONIT_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CHKNONIT.CheckedChanged
-        If CHKIT.Checked Then
+        ' Only a tick clears the other box, so the other box's handler, raised by that, leaves
+        ' this one ticked.
+        If CHKIT.Checked And CHKNONIT.Checked Then
             CHKIT.Checked = False
         End If
         If CHKNONIT.Checked Then
@@ -696,7 +698,7 @@ Public Class compact_database
     End Sub
 
     Private Sub CHKIT_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CHKIT.CheckedChanged
-        If CHKNONIT.Checked Then
+        If CHKNONIT.Checked And CHKIT.Checked Then
             CHKNONIT.Checked = False
         End If
         If CHKIT.Checked Then

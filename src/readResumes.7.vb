@@ -145,7 +145,7 @@ Partial Public Class readResumes
                         For currentRow = 0 To nRowsToScan - 1
                             myrow = myDataTable.Rows.Item(currentRow)
 
-                            If myrow.Item(currentColumn.ColumnName) <> Nothing Then
+                            If myrow.Item(currentColumn.ColumnName).ToString <> Nothing Then
                                 currentRowWidth = graphics.MeasureString(myrow.ItemArray(i).ToString(), dataGrid.Font).Width
                                 currentColumnWidth = Math.Max(currentColumnWidth, currentRowWidth)
                             End If
@@ -305,7 +305,7 @@ Partial Public Class readResumes
                     pnlComments.Visible = True
                     ' The grid stays disabled while a panel is open. Cancel enables it again.
                     DataGrid1.Enabled = False
-                    TextBox1.Text = DataGrid1.Item(ROWNO, COLNO)
+                    TextBox1.Text = DataGrid1.Item(ROWNO, COLNO).ToString
                     TextBox1.Focus()
                 End If
 
@@ -315,7 +315,7 @@ Partial Public Class readResumes
                 If ROWNO < ROWCOUNT Then
                     pnlEmailIdEdit.Visible = True
                     DataGrid1.Enabled = False
-                    txtEmailEditText.Text = DataGrid1.Item(ROWNO, COLNO)
+                    txtEmailEditText.Text = DataGrid1.Item(ROWNO, COLNO).ToString
                     txtEmailEditText.Focus()
                 End If
             End If
@@ -441,7 +441,7 @@ repeatthissortingrituals:
 
         Dim connection As OleDbConnection
         Dim objadapter As OleDbDataAdapter
-        Dim Datasetobj As DataSet
+        Dim Datasetobj As New DataSet
 
 
         Try
@@ -459,7 +459,7 @@ repeatthissortingrituals:
             Importexceldataset = Datasetobj
             connection.Close()
         Catch ex As Exception
-            connection.Close()
+            If connection IsNot Nothing Then connection.Close()
             ' On failure the caller gets whatever was filled, often a DataSet with no tables. The
             ' import handler checks for that.
             Importexceldataset = Datasetobj

@@ -58,8 +58,8 @@ Partial Public Class readResumes
                 temp = ""
 
                 ' Files whose attributes are exactly Hidden plus Archive are not read. They, and
-                ' files that fail to open, are scored on empty text, so they get 0.
-                If (File.GetAttributes(filename) = (FileAttributes.Hidden Or FileAttributes.Archive)) = False Then
+                ' files that are gone or fail to open, are scored on empty text, so they get 0.
+                If File.Exists(filename) AndAlso (File.GetAttributes(filename) = (FileAttributes.Hidden Or FileAttributes.Archive)) = False Then
 
                     If System.IO.File.Exists(filename) = True Then
                         Try
@@ -376,9 +376,9 @@ Partial Public Class readResumes
 
     Private Sub btnEmailEditSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEmailEditSave.Click
         Dim newEmailId As String = txtEmailEditText.Text.ToString.Trim
-        ' Accepts the input when an address-shaped run of text appears anywhere in it.
+        ' Accepts the input only when the whole of it is one address.
         If _
-               Regex.IsMatch(newEmailId, "\w+([-+.]\w+)*@\w+([-.]\w+)*\.\w+([-.]\w+)*") _
+               Regex.IsMatch(newEmailId, "^\w+([-+.]\w+)*@\w+([-.]\w+)*\.\w+([-.]\w+)*$") _
                Then
             pnlEmailIdEdit.Visible = False
             DataGrid1.Enabled = True
@@ -439,10 +439,10 @@ Partial Public Class readResumes
                 If EMAILIDS Is Nothing Then
                     EMAILIDS = EMAILIDS & "," & DataGrid1.Item(ROWNO, 4)
                 ElseIf _
-                      Regex.IsMatch(EMAILIDS, "\b(" & Regex.Escape(DataGrid1.Item(ROWNO, 4)) & ")\b", _
+                      Regex.IsMatch(EMAILIDS, ",(" & Regex.Escape(DataGrid1.Item(ROWNO, 4)) & ")(,|$)", _
                                     RegexOptions.IgnoreCase) = False Then
-                    ' Appends an address only when the list does not already hold it, compared
-                    ' case-insensitively. A candidate tagged twice is mailed once.
+                    ' Appends an address only when the list does not already hold it as a whole
+                    ' entry, compared case-insensitively. A candidate tagged twice is mailed once.
                     EMAILIDS = EMAILIDS & "," & DataGrid1.Item(ROWNO, 4)
                 End If
             End If

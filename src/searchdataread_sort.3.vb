@@ -134,8 +134,8 @@ Partial Public Class searchdataread_sort
                     ' indeterminate one.
                     chkbx.NullValue = True
                     chkbx.AllowNull = False
-                    nWidth = graphics.MeasureString(TextCol.HeaderText, dataGrid.Font).Width
-                    TextCol.Width = nWidth + 4
+                    nWidth = graphics.MeasureString(chkbx.HeaderText, dataGrid.Font).Width
+                    chkbx.Width = nWidth + 4
                     TableStyle.GridColumnStyles.Add(chkbx)
                 ElseIf numColumns = 2 Then
                     thisColumn = dt.Columns(numColumns)
@@ -150,7 +150,7 @@ Partial Public Class searchdataread_sort
                     For nRow = 0 To nRowsToScan - 1 Step 1
                         thisRow = dt.Rows(nRow)
                         ' In column 2, only values that compare unequal to Nothing are measured.
-                        If thisRow(thisColumn.ColumnName) <> Nothing Then
+                        If thisRow(thisColumn.ColumnName).ToString <> Nothing Then
                             nNewWidth = graphics.MeasureString(thisRow.ItemArray(numColumns).ToString, dataGrid.Font).Width
 
                             nWidth = Math.Max(nWidth, nNewWidth)

@@ -112,9 +112,9 @@ Partial Public Class searchdataread_sort
             NEWROW.Item("SNO") = CDec(DataGrid2.Item(I, 1))
             NEWROW.Item("RAWSCORE") = CDec(DataGrid2.Item(I, 2))
             NEWROW.Item("FILENAME") = CStr(DataGrid2.Item(I, 3))
-            NEWROW.Item("EMAIL") = CStr(DataGrid2.Item(I, 4))
-            NEWROW.Item("MARK") = CBool(DataGrid2.Item(I, 5))
-            NEWROW.Item("COMMENT") = CStr(DataGrid2.Item(I, 6))
+            NEWROW.Item("EMAIL") = DataGrid2.Item(I, 4)
+            NEWROW.Item("MARK") = DataGrid2.Item(I, 5)
+            NEWROW.Item("COMMENT") = DataGrid2.Item(I, 6)
             DT_RESUMERESULTS.Rows.Add(NEWROW)
             NEWROW = Nothing
         Next
@@ -270,7 +270,7 @@ Partial Public Class searchdataread_sort
                     ' The grid stays disabled while the panel is open, so COLNO and ROWNO cannot
                     ' change before OK or Cancel reads them.
                     DataGrid2.Enabled = False
-                    TXTCOMMENT.Text = DataGrid2(RNO, CNO)
+                    TXTCOMMENT.Text = DataGrid2(RNO, CNO).ToString
                     TXTCOMMENT.Focus()
                 End If
             End If
@@ -279,7 +279,7 @@ Partial Public Class searchdataread_sort
 
                     Me.pnlEmailIdEdit.Visible = True
                     DataGrid2.Enabled = False
-                    Me.txtEmailEditText.Text = DataGrid2(RNO, CNO)
+                    Me.txtEmailEditText.Text = DataGrid2(RNO, CNO).ToString
                     Me.txtEmailEditText.Focus()
                 End If
             End If

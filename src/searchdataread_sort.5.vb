@@ -38,7 +38,7 @@ Partial Public Class searchdataread_sort
                 If col = 4 AndAlso ROWNO < ROWCOUNT Then
                     pnlEmailIdEdit.Visible = True
                     DataGrid2.Enabled = False
-                    txtEmailEditText.Text = DataGrid2(row, col)
+                    txtEmailEditText.Text = DataGrid2(row, col).ToString
 
                     txtEmailEditText.Focus()
                 End If
@@ -53,10 +53,10 @@ Partial Public Class searchdataread_sort
         Dim dssearchname As System.Data.DataSet = New DataSet
         ' Rows(0) requires the query to return a row for SEARCHID.
         dssearchname = objdbfunctions.SEARCHDATA_SELECT_SPECIFIC_searchname(SEARCHID)
-        ' SEARCHFLAG 1 means the search has no name yet, so saving checks the name is unused and
-        ' passes True. With 0 the name is kept read-only and saving passes False. An empty-string
-        ' name sets neither value, so the previous flag remains.
-        If IsDBNull(dssearchname.Tables(0).Rows(0).Item("SEARCHNAME")) Then
+        ' SEARCHFLAG 1 means the search has no name yet (none or an empty one), so saving checks
+        ' the name is unused and passes True. With 0 the name is kept read-only and saving passes
+        ' False.
+        If IsDBNull(dssearchname.Tables(0).Rows(0).Item("SEARCHNAME")) OrElse dssearchname.Tables(0).Rows(0).Item("SEARCHNAME") = "" Then
             SEARCHFLAG = 1
         Else
             If dssearchname.Tables(0).Rows(0).Item("SEARCHNAME") = "" Then
@@ -98,9 +98,9 @@ Partial Public Class searchdataread_sort
             Else
                 If SEARCHID <> 0 Then
                     If SEARCHFLAG = 1 Then
-                        SEARCHFLAG = 0
                         Dim COUNT1 As Integer = objdbfunctions.SEARCHNAME_SELECT_COUNT(SearchName)
                         If COUNT1 = 0 Then
+                            SEARCHFLAG = 0
                             Dim view1 As DataView = CType(DataGrid2.DataSource, DataView) 'SOURCE CAST IS VIEW1
                             Dim ds_copy1 As New DataSet
                             Dim dt_copy1 As New DataTable
@@ -170,9 +170,9 @@ Partial Public Class searchdataread_sort
     End Sub
 
     Private Sub CHKNONIT_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CHKNONIT.CheckedChanged
-        ' Unchecking the other box raises its own handler, which hides its list, so at most one
+        ' Ticking this box unchecks the other, whose handler hides its list, so at most one
         ' category list is visible.
-        If CHKIT.Checked = True Then
+        If CHKIT.Checked = True And CHKNONIT.Checked = True Then
             CHKIT.Checked = False
         End If
         If CHKNONIT.Checked = True Then
@@ -185,7 +185,7 @@ Partial Public Class searchdataread_sort
     End Sub
 
     Private Sub CHKIT_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CHKIT.CheckedChanged
-        If CHKNONIT.Checked = True Then
+        If CHKNONIT.Checked = True And CHKIT.Checked = True Then
             CHKNONIT.Checked = False
         End If
         If CHKIT.Checked = True Then
@@ -255,9 +255,8 @@ Partial Public Class searchdataread_sort
 
     Private Sub btnEmailEditSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEmailEditSave.Click
         Dim changedEmailId As String = txtEmailEditText.Text.ToString.Trim
-        ' The pattern is not anchored, so the text passes when any part of it has the form of an
-        ' address.
-        If System.Text.RegularExpressions.Regex.IsMatch(changedEmailId, "\w+([-+.]\w+)*@\w+([-.]\w+)*\.\w+([-.]\w+)*") = True Then
+        ' The pattern is anchored, so the text passes only when the whole of it is one address.
+        If System.Text.RegularExpressions.Regex.IsMatch(changedEmailId, "^\w+([-+.]\w+)*@\w+([-.]\w+)*\.\w+([-.]\w+)*$") = True Then
             pnlEmailIdEdit.Visible = False
             DataGrid2.Enabled = True
             ' If ROWNO is not below DATASETCOUNTER the panel still closes but nothing is written.

@@ -3,9 +3,9 @@ Public Class RateResumesTests
         Dim folder As String = Path.Combine(Path.GetTempPath(), "rr-" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(Path.Combine(folder, "sub"))
         ' Unix line ends, with ORACLE ending a line.
-        File.WriteAllText(Path.Combine(folder, "all.txt"), "Ann" & vbLf & "ann@mail.com" & vbLf & "SQL, Oracle" & vbLf & "PL/SQL, indexing, backup")
+        File.WriteAllText(Path.Combine(folder, "all.txt"), "Ann" & vbLf & "ann@mail.com" & vbLf & "MySQL, SQL, Oracle" & vbLf & "PL/SQL, indexing, backup")
         File.WriteAllText(Path.Combine(folder, "some.html"), "<p>Bob bob@corp.com</p><p>SQL and ORACLE</p>")
-        File.WriteAllText(Path.Combine(folder, "sub", "deep.rtf"), "{\rtf1\ansi Cy cy@deep.com\par backup\par}")
+        File.WriteAllText(Path.Combine(folder, "sub", "deep.rtf"), "{\rtf1\ansi Cy cy@deep.com\par backups, backup\par}")
         File.WriteAllText(Path.Combine(folder, "empty.txt"), "")
         File.WriteAllText(Path.Combine(folder, "skip.pdf"), "SQL")
         Return folder
@@ -66,11 +66,16 @@ Public Class RateResumesTests
     <Fact>
     Public Sub ReIndexScoresTheShareOfListedKeywordsFound()
         FreshDatabase()
-        Dim form = RateFolder(ResumeFolder())
+        Dim folder As String = ResumeFolder()
+        Dim form = RateFolder(folder)
         Run(form, "BTNCUSTOM_Click")
         form.ListBox2.DataSource = New ArrayList From {"BACKUP", "ORACLE", "PERL"}
         Run(form, "btnReIndex_Click")
         Assert.Equal({67, 33, 33}, Enumerable.Range(0, 3).Select(Function(r) CInt(form.DataGrid1(r, 2))).ToArray)
+        ' A resume gone since the rating scores 0.
+        File.Delete(Path.Combine(folder, "some.html"))
+        Run(form, "btnReIndex_Click")
+        Assert.Equal({67, 33, 0}, Enumerable.Range(0, 3).Select(Function(r) CInt(form.DataGrid1(r, 2))).ToArray)
         form.Close()
     End Sub
 

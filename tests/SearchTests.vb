@@ -35,9 +35,37 @@ Public Class SearchTests
         Assert.Contains("PLEASE ENTER SEARCH NAME", Messages.Single)
         Run(form, "BTNUPDATESEARCH_Click")
         form.txtSearchName.Text = " Shortlist "
-        Run(form, "btnSaveSearchName_Click")
-        Assert.Contains("YOU ALREADY HAVE ASSIGNED THIS SEARCHNAME", Messages.Single)
+        For click As Integer = 1 To 2
+            Run(form, "btnSaveSearchName_Click")
+            Assert.Contains("YOU ALREADY HAVE ASSIGNED THIS SEARCHNAME", Messages.Single)
+        Next
+        Dim unnamed As Integer = Field(form, "SEARCHID")
         form.Close()
+        ' Search My Searches refuses the name for the search left unnamed, each time too.
+        Dim search = Shown(New RESUMERATER.searchdataread_sort)
+        search.DataGrid1(Enumerable.Range(0, 2).First(Function(r) CInt(search.DataGrid1(r, 0)) = unnamed), 3) = True
+        Run(search, "btngetdata_Click")
+        Run(search, "btnupdatesearch_Click")
+        search.txtSearchName.Text = "shortlist"
+        For click As Integer = 1 To 2
+            Run(search, "btnSaveSearchName_Click")
+            Assert.Contains("YOU ALREADY HAVE ASSIGNED THIS SEARCHNAME", Messages.Single)
+        Next
+        search.Close()
+    End Sub
+
+    <Fact>
+    Public Sub TickingOneFunctionBoxUnticksTheOther()
+        FreshDatabase()
+        For Each form As Form In {New RESUMERATER.compact_database, New RESUMERATER.searchdataread_sort}
+            Dim nonIT, IT As CheckBox
+            nonIT = Shown(form).Controls.Find("CHKNONIT", True).Single
+            IT = form.Controls.Find("CHKIT", True).Single
+            nonIT.Checked = True
+            IT.Checked = True
+            Assert.Equal({False, True}, {nonIT.Checked, IT.Checked})
+            form.Close()
+        Next
     End Sub
 
     <Fact>
