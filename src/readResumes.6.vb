@@ -70,8 +70,9 @@ Partial Public Class readResumes
                                     End If
                                     RDR.Close()
                                 Catch ex As Exception
-                                    ' A read failure jumps to the common exit, which re-enables
-                                    ' the button without a message.
+                                    ' A read failure jumps to the common exit, which shows the
+                                    ' error and re-enables the button.
+                                    MSGTEXT = ex.Message
                                     GoTo happyending
                                 End Try
                             End If
@@ -131,6 +132,8 @@ Partial Public Class readResumes
                                 End If
                             End If
 
+                        Else
+                            GoTo happyending
                         End If
                         FILEPATH = DACONNECTION.apathfinder
                         ' BASENAME is the file name without its last extension, with inner dots
@@ -154,10 +157,10 @@ Partial Public Class readResumes
                         If PhotoName = "DOC" Or PhotoName = "RTF" Then
 
                             Dim wrd As Word.Application = New Word.ApplicationClass
-                            Dim DOC As Word.Document = New Word.DocumentClass
+                            Dim DOC As Word.Document
 
                             Try
-                                wrd.Documents.Open(FILEPATH1)
+                                DOC = wrd.Documents.Open(FILEPATH1)
                                 wrd.ActiveDocument.Content.Select()
 
                                 ' Copying replaces whatever the user had on the clipboard.
@@ -251,6 +254,11 @@ Partial Public Class readResumes
 
                                                 ' A match at the very end counts as outside a tag.
                                                 If AftString.Length = 0 Then IUYT = 1
+                                                ' A letter, digit or underscore beside the match
+                                                ' makes it part of a longer word, and the link's
+                                                ' closing tags after it put it inside a link made
+                                                ' already: neither is linked.
+                                                If Regex.IsMatch(Bo1, "\w\z") Or Regex.IsMatch(AftString, "^(\w|[^<>]*" & Regex.Escape(afterstring) & ")") Then IUYT = 0
 
                                                 If IUYT = 1 Then
 10:                                                 Twostrings = Twostrings.Replace("http://en.wikipedia.org/wiki/", "http://en.wikipedia.org/wiki/" & Fstring)
@@ -264,7 +272,9 @@ Partial Public Class readResumes
                                                     Twostrings = "<a href=" & Chr(34) & "http://en.wikipedia.org/wiki/" & Chr(34) & "target =_blank><b><i><font color=red>"
                                                 End If
                                             End If
-20:                                         Two = Three + Twostrings.Length + B_String.Length + afterstring.Length
+                                            ' The search goes on past the link, or past the
+                                            ' match where none was made.
+20:                                         If IUYT = 1 Then Two = Three + Twostrings.Length + B_String.Length + afterstring.Length Else Two = Three + B_String.Length
                                         Loop
 
                                     Next
@@ -278,13 +288,14 @@ Partial Public Class readResumes
 
                             Catch ex As Exception
                                 ' Any failure while converting or writing jumps to the common
-                                ' exit, so the browser is not started.
+                                ' exit, which shows the error, so the browser is not started.
+                                MSGTEXT = ex.Message
                                 GoTo happyending
                             End Try
 
                             Try
                                 ' A failure to start the browser is reported as a missing file.
-                                Process.Start("IEXPLORE.exe", FILEPATH2)
+                                Process.Start("IEXPLORE.exe", """" & FILEPATH2 & """")
                             Catch EX As Exception
                                 MessageBox.Show("File NOT FOUND", "CAN'T OPEN", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                             End Try
@@ -342,13 +353,14 @@ Partial Public Class readResumes
                                                 End If
                                             Next
                                             If AftString.Length = 0 Then IUYT = 1
+                                            If Regex.IsMatch(Bo1, "\w\z") Or Regex.IsMatch(AftString, "^(\w|[^<>]*" & Regex.Escape(afterstring) & ")") Then IUYT = 0
                                             If IUYT = 1 Then
 40:                                             Twostrings = Twostrings.Replace("http://en.wikipedia.org/wiki/", "http://en.wikipedia.org/wiki/" & Fstring)
                                                 PHRTORET = Bo1 & Twostrings & Fstring & afterstring & AftString
                                                 Twostrings = "<a href=" & Chr(34) & "http://en.wikipedia.org/wiki/" & Chr(34) & "target =_blank><b><i><font color=red>"
                                             End If
                                         End If
-50:                                     UD = L + Twostrings.Length + B_String.Length + afterstring.Length
+50:                                     If IUYT = 1 Then UD = L + Twostrings.Length + B_String.Length + afterstring.Length Else UD = L + B_String.Length
                                     Loop
                                 Next
                             End If
@@ -366,7 +378,7 @@ Partial Public Class readResumes
                             sw.WriteLine(PHRTORET)
                             sw.Close()
                             Try
-                                Process.Start("IEXPLORE.exe", FILEPATH2)
+                                Process.Start("IEXPLORE.exe", """" & FILEPATH2 & """")
                             Catch EX As Exception
                                 MessageBox.Show("File NOT FOUND", "CAN'T OPEN", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                             End Try
@@ -511,8 +523,8 @@ happyending:
     'TO SAVE SEARCHES
     ''' <summary>
     ''' SEARCHFLAG = 1 saves a new search under a name that must not exist yet; any other value
-    ''' updates SEARCHID. Every path resets it to 0, so it has to be set again before the next new
-    ''' save.
+    ''' updates SEARCHID. Every path but a name already in use resets it to 0, so it has to be set
+    ''' again before the next new save.
     ''' </summary>
     Private Sub btnSaveSearchName_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveSearchName.Click
         Dim DATE1 As String
@@ -531,10 +543,10 @@ happyending:
         End If
 
         If SEARCHFLAG = 1 Then
-            SEARCHFLAG = 0
             Dim COUNT As Integer = objdbfunctions.SEARCHNAME_SELECT_COUNT(SEARCHTITLE)
 
             If COUNT = 0 Then
+                SEARCHFLAG = 0
                 Dim DS As DataSet
                 Dim DV As DataView
                 DV = CType(DataGrid1.DataSource, DataView)

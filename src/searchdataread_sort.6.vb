@@ -83,9 +83,8 @@ Partial Public Class searchdataread_sort
                         Splitup = filename.Split(".")
                         index = Splitup.Length - 1
                         Mode = Splitup(index).ToUpper.ToString.Trim
-                        ' Only a file whose attributes are exactly Hidden plus Archive is skipped.
-                        ' Hidden alone, or Hidden with ReadOnly, still passes. A skipped file gets
-                        ' no keywords, so its copy is written without links.
+                        ' Only a file whose attributes are exactly Hidden plus Archive is skipped:
+                        ' no copy is written. Hidden alone, or Hidden with ReadOnly, still passes.
                         If Not System.IO.File.GetAttributes(filename) = (System.IO.FileAttributes.Hidden Or System.IO.FileAttributes.Archive) Then
                             If System.IO.File.Exists(filename) Then
                                 Try
@@ -103,8 +102,8 @@ Partial Public Class searchdataread_sort
                                     End If
                                     sri.Close()
                                 Catch ex As Exception
-                                    ' A read failure jumps to label 100. errstr is still Nothing,
-                                    ' which equals "" in VB, so no message is shown.
+                                    ' A read failure jumps to label 100, which shows the error.
+                                    errstr = ex.Message
                                     GoTo 100
                                 End Try
                             End If
@@ -152,6 +151,8 @@ Partial Public Class searchdataread_sort
                                 End If
 
                             End If
+                        Else
+                            GoTo 100
                         End If
                         ADHIC = DACONNECTION.apathfinder
                         arrfilename = filename.Split(System.IO.Path.DirectorySeparatorChar)
@@ -173,11 +174,8 @@ Partial Public Class searchdataread_sort
                             wordapp = New Word.Application
 
 
-                            worddoc = New Word.Document
-
-
                             Try
-                                wordapp.Documents.Open(filename)
+                                worddoc = wordapp.Documents.Open(filename)
                                 wordapp.ActiveDocument.Content.Select()
                                 ' The copy replaces whatever the user had on the clipboard. The
                                 ' HTML form of this copy is what gets highlighted.
@@ -292,6 +290,11 @@ Partial Public Class searchdataread_sort
                                                     ' A match at the very end has no suffix and counts
                                                     ' as followed by text.
                                                     If tmpstr4.Length = 0 Then blnobj = 1
+                                                    ' A letter, digit or underscore beside the match
+                                                    ' makes it part of a longer word, and the link's
+                                                    ' closing tags after it put it inside a link
+                                                    ' made already: neither is linked.
+                                                    If System.Text.RegularExpressions.Regex.IsMatch(tmpstr, "\w\z") Or System.Text.RegularExpressions.Regex.IsMatch(tmpstr4, "^(\w|[^<>]*" & System.Text.RegularExpressions.Regex.Escape(pickresult2) & ")") Then blnobj = 0
                                                     If blnobj = 1 Then
 
 10:                                                     pickresult = pickresult.Replace("http://en.wikipedia.org/wiki/", "http://en.wikipedia.org/wiki/" + searhstring)
@@ -307,7 +310,9 @@ Partial Public Class searchdataread_sort
                                                 End If
 
 
-20:                                             imark = TempOBJ + pickresult.Length + outt.Length + pickresult2.Length
+                                                ' The search goes on past the link, or past the
+                                                ' match where none was made.
+20:                                             If blnobj = 1 Then imark = TempOBJ + pickresult.Length + outt.Length + pickresult2.Length Else imark = TempOBJ + outt.Length
 
                                             End If
                                         End While
@@ -323,13 +328,13 @@ Partial Public Class searchdataread_sort
                                 objstream.WriteLine(temptxt)
                                 objstream.Close()
                             Catch ex As Exception
-
+                                errstr = ex.Message
                                 GoTo 100
                             End Try
 
 
                             Try
-                                System.Diagnostics.Process.Start("IEXPLORE.exe", newfilenm)
+                                System.Diagnostics.Process.Start("IEXPLORE.exe", """" & newfilenm & """")
                             Catch ex As Exception
 
                                 MessageBox.Show("File NOT FOUND", "CAN'T OPEN", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -410,6 +415,7 @@ Partial Public Class searchdataread_sort
                                                     End If
                                                 Next
                                                 If tmpstr4.Length = 0 Then blnobj = 1
+                                                If System.Text.RegularExpressions.Regex.IsMatch(tmpstr, "\w\z") Or System.Text.RegularExpressions.Regex.IsMatch(tmpstr4, "^(\w|[^<>]*" & System.Text.RegularExpressions.Regex.Escape(pickresult) & ")") Then blnobj = 0
                                                 If blnobj = 1 Then
 
 40:                                                 pickresult2 = pickresult2.Replace("http://en.wikipedia.org/wiki/", "http://en.wikipedia.org/wiki/" + searhstring)
@@ -424,7 +430,7 @@ Partial Public Class searchdataread_sort
                                             End If
 
 
-50:                                         imark = TempOBJ + pickresult2.Length + outt.Length + pickresult.Length
+50:                                         If blnobj = 1 Then imark = TempOBJ + pickresult2.Length + outt.Length + pickresult.Length Else imark = TempOBJ + outt.Length
 
                                         End If
                                     End While
@@ -442,7 +448,7 @@ Partial Public Class searchdataread_sort
                             objstream.WriteLine(bodytext2)
                             objstream.Close()
                             Try
-                                System.Diagnostics.Process.Start("IEXPLORE.exe", newfilenm)
+                                System.Diagnostics.Process.Start("IEXPLORE.exe", """" & newfilenm & """")
                             Catch ex As Exception
 
                                 MessageBox.Show("File NOT FOUND", "CAN'T OPEN", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

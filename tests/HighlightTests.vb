@@ -34,13 +34,16 @@ Public Class HighlightTests
         Dim page As String = Highlighted("all.HTML")
         Assert.Contains("wiki/ORACLE""target =_blank><b><i><font color=red>ORACLE</font>", page)
         Assert.Contains("<font color=red>PL/SQL</font>", page)
+        ' A keyword inside a longer word or inside a link is left alone, and the next one is linked.
+        Assert.Contains("MySQL, <a href=""http://en.wikipedia.org/wiki/SQL", page)
+        Assert.DoesNotContain("/<a", page)
         Run(form, "Button1_Click")
         Assert.Contains("NOTEPAD " & CStr(form.DataGrid1(0, 3)), Recorded("NOTEPAD"))
         form.Close()
     End Sub
 
     <Fact>
-    Public Sub SavedRtfResumeIsHighlightedThroughWord()
+    Public Sub SavedRtfResumeThroughWordAndTextResumeAreHighlighted()
         FreshDatabase()
         SearchTests.SavedSearch("rtf").Close()
         Dim search = Shown(New RESUMERATER.searchdataread_sort)
@@ -49,8 +52,14 @@ Public Class HighlightTests
         search.DataGrid2(2, 0) = True
         Run(search, "btnHighlightd_Click")
         Dim page As String = Highlighted("deep.html")
-        Assert.Contains("<font color=red>BACKUP</font>", page)
+        Assert.Contains("backups, <a href=""http://en.wikipedia.org/wiki/BACKUP", page)
         Assert.DoesNotContain("\rtf", page)
+        search.DataGrid2(2, 0) = False
+        search.DataGrid2(0, 0) = True
+        Run(search, "btnHighlightd_Click")
+        page = Highlighted("all.HTML")
+        Assert.Contains("MySQL, <a href=""http://en.wikipedia.org/wiki/SQL", page)
+        Assert.DoesNotContain("/<a", page)
         search.Close()
     End Sub
 End Class
