@@ -27,6 +27,14 @@ Public Class SearchTests
         search.Close()
     End Sub
 
+    ''' <summary>Saves the search under the name typed, twice, as a user who tries again does.</summary>
+    Private Shared Sub NameInUseIsRefusedTwice(ByVal form As Form)
+        For click As Integer = 1 To 2
+            Run(form, "btnSaveSearchName_Click")
+            Assert.Contains("YOU ALREADY HAVE ASSIGNED THIS SEARCHNAME", Messages.Single)
+        Next
+    End Sub
+
     <Fact>
     Public Sub SearchNameMustBeGivenAndNew()
         FreshDatabase()
@@ -35,10 +43,7 @@ Public Class SearchTests
         Assert.Contains("PLEASE ENTER SEARCH NAME", Messages.Single)
         Run(form, "BTNUPDATESEARCH_Click")
         form.txtSearchName.Text = " Shortlist "
-        For click As Integer = 1 To 2
-            Run(form, "btnSaveSearchName_Click")
-            Assert.Contains("YOU ALREADY HAVE ASSIGNED THIS SEARCHNAME", Messages.Single)
-        Next
+        NameInUseIsRefusedTwice(form)
         Dim unnamed As Integer = Field(form, "SEARCHID")
         form.Close()
         ' Search My Searches refuses the name for the search left unnamed, each time too.
@@ -47,10 +52,7 @@ Public Class SearchTests
         Run(search, "btngetdata_Click")
         Run(search, "btnupdatesearch_Click")
         search.txtSearchName.Text = "shortlist"
-        For click As Integer = 1 To 2
-            Run(search, "btnSaveSearchName_Click")
-            Assert.Contains("YOU ALREADY HAVE ASSIGNED THIS SEARCHNAME", Messages.Single)
-        Next
+        NameInUseIsRefusedTwice(search)
         search.Close()
     End Sub
 
