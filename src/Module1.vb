@@ -6,7 +6,7 @@ Module Module1
     ''' Gives access to the module-private fields. Every instance reads and writes the same shared
     ''' values, and the setters return Nothing.
     ''' </summary>
-    Public Class x
+    Public Class SharedData
         Public Function setview(ByVal a As DataView)
             dv = a
         End Function

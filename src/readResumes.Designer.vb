@@ -48,7 +48,7 @@ Partial Public Class readResumes
         Me.txtSearchName = New System.Windows.Forms.TextBox()
         Me.btnReIndex = New System.Windows.Forms.Button()
         Me.btnAddToList = New System.Windows.Forms.Button()
-        Me.Button5btnImportListToExcel = New System.Windows.Forms.Button()
+        Me.btnImportListToExcel = New System.Windows.Forms.Button()
         Me.ListBox2 = New System.Windows.Forms.ListBox()
         Me.btnExportListToExcel = New System.Windows.Forms.Button()
         Me.TXTKEYWORDMONSTER = New System.Windows.Forms.TextBox()
@@ -547,15 +547,15 @@ Partial Public Class readResumes
         Me.btnAddToList.TabIndex = 92
         Me.btnAddToList.Text = "ADD"
         '
-        'Button5btnImportListToExcel
+        'btnImportListToExcel
         '
-        Me.Button5btnImportListToExcel.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button5btnImportListToExcel.ForeColor = System.Drawing.Color.Black
-        Me.Button5btnImportListToExcel.Location = New System.Drawing.Point(464, 40)
-        Me.Button5btnImportListToExcel.Name = "Button5btnImportListToExcel"
-        Me.Button5btnImportListToExcel.Size = New System.Drawing.Size(70, 48)
-        Me.Button5btnImportListToExcel.TabIndex = 91
-        Me.Button5btnImportListToExcel.Text = "IMPORT FROM EXCEL"
+        Me.btnImportListToExcel.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnImportListToExcel.ForeColor = System.Drawing.Color.Black
+        Me.btnImportListToExcel.Location = New System.Drawing.Point(464, 40)
+        Me.btnImportListToExcel.Name = "btnImportListToExcel"
+        Me.btnImportListToExcel.Size = New System.Drawing.Size(70, 48)
+        Me.btnImportListToExcel.TabIndex = 91
+        Me.btnImportListToExcel.Text = "IMPORT FROM EXCEL"
         '
         'ListBox2
         '
@@ -600,7 +600,7 @@ Partial Public Class readResumes
         Me.grpReindex.Controls.Add(Me.Button4)
         Me.grpReindex.Controls.Add(Me.ListBox1)
         Me.grpReindex.Controls.Add(Me.ListBox2)
-        Me.grpReindex.Controls.Add(Me.Button5btnImportListToExcel)
+        Me.grpReindex.Controls.Add(Me.btnImportListToExcel)
         Me.grpReindex.Controls.Add(Me.btnExportListToExcel)
         Me.grpReindex.Controls.Add(Me.btnReIndex)
         Me.grpReindex.Controls.Add(Me.TXTKEYWORDMONSTER)

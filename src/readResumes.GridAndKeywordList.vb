@@ -64,8 +64,8 @@ Partial Public Class readResumes
                 ' it is applied to that table.
                 myTableStyle.MappingName = myDataTable.TableName
 
-                Dim columnwheelchair As New FormattableCheckBoxColumn
-                Dim columnNIC As New FormattableCheckBoxColumn
+                Dim columnOpen As New FormattableCheckBoxColumn
+                Dim columnMark As New FormattableCheckBoxColumn
                 Dim myColumnTextbox As New FormattableTextBoxColumn
                 Dim columnEmailId As New FormattableTextBoxColumn
                 Dim colComments As New FormattableTextBoxColumn
@@ -77,36 +77,35 @@ Partial Public Class readResumes
 
                         currentColumn = myDataTable.Columns.Item(i)
 
-                        columnwheelchair.HeaderText = currentColumn.Caption
-                        columnwheelchair.MappingName = currentColumn.ColumnName
-                        columnwheelchair.ReadOnly = False
+                        columnOpen.HeaderText = currentColumn.Caption
+                        columnOpen.MappingName = currentColumn.ColumnName
+                        columnOpen.ReadOnly = False
                         ' An editable tick box with no third state; a null cell shows as ticked.
-                        columnwheelchair.NullValue = True
-                        columnwheelchair.AllowNull = False
-                        AddHandler columnwheelchair.SetCellFormat, AddressOf FormatGridRow
+                        columnOpen.NullValue = True
+                        columnOpen.AllowNull = False
+                        AddHandler columnOpen.SetCellFormat, AddressOf FormatGridRow
 
                         'Making Columnwidth
-                        currentColumnWidth = graphics.MeasureString(columnwheelchair.HeaderText, dataGrid.Font).Width
-                        columnwheelchair.Width = currentColumnWidth + 4
+                        currentColumnWidth = graphics.MeasureString(columnOpen.HeaderText, dataGrid.Font).Width
+                        columnOpen.Width = currentColumnWidth + 4
 
-                        myTableStyle.GridColumnStyles.Add(columnwheelchair)
-                        'NIC CANDIDATEID
+                        myTableStyle.GridColumnStyles.Add(columnOpen)
                     ElseIf (i = 5) Then
 
                         currentColumn = myDataTable.Columns.Item(i)
 
-                        columnNIC.HeaderText = currentColumn.Caption
-                        columnNIC.MappingName = currentColumn.ColumnName
-                        columnNIC.ReadOnly = False
-                        columnNIC.NullValue = True
-                        columnNIC.AllowNull = False
-                        AddHandler columnNIC.SetCellFormat, AddressOf FormatGridRow
+                        columnMark.HeaderText = currentColumn.Caption
+                        columnMark.MappingName = currentColumn.ColumnName
+                        columnMark.ReadOnly = False
+                        columnMark.NullValue = True
+                        columnMark.AllowNull = False
+                        AddHandler columnMark.SetCellFormat, AddressOf FormatGridRow
 
                         'Making Columnwidth
-                        currentColumnWidth = graphics.MeasureString(columnNIC.HeaderText, dataGrid.Font).Width
-                        columnNIC.Width = currentColumnWidth + 4
+                        currentColumnWidth = graphics.MeasureString(columnMark.HeaderText, dataGrid.Font).Width
+                        columnMark.Width = currentColumnWidth + 4
 
-                        myTableStyle.GridColumnStyles.Add(columnNIC)
+                        myTableStyle.GridColumnStyles.Add(columnMark)
 
                     ElseIf (i = 4) Then
                         ' The email column is sized to fit this sample address rather than its
@@ -193,7 +192,7 @@ Partial Public Class readResumes
 
         Dim i As Integer
 
-        Dim FilteringOb As x = New x()
+        Dim FilteringOb As SharedData = New SharedData()
         Dim objdataview As DataView = DataGrid1.DataSource
         FilteringOb.setview(objdataview)
         objdataview = FilteringOb.getdataview
@@ -216,7 +215,7 @@ Partial Public Class readResumes
         Dim i As Integer
 
 
-        Dim FilteringOb As x = New x()
+        Dim FilteringOb As SharedData = New SharedData()
         Dim objdataview As DataView = DataGrid1.DataSource
         FilteringOb.setview(objdataview)
         objdataview = FilteringOb.getdataview
@@ -236,7 +235,7 @@ Partial Public Class readResumes
 
         Dim i As Integer
 
-        Dim FilteringOb As x = New x()
+        Dim FilteringOb As SharedData = New SharedData()
         Dim objdataview As DataView = DataGrid1.DataSource
         FilteringOb.setview(objdataview)
         objdataview = FilteringOb.getdataview
@@ -256,7 +255,7 @@ Partial Public Class readResumes
         Dim i As Integer
 
 
-        Dim FilteringOb As x = New x()
+        Dim FilteringOb As SharedData = New SharedData()
         Dim objdataview As DataView = DataGrid1.DataSource
         FilteringOb.setview(objdataview)
         objdataview = FilteringOb.getdataview
@@ -276,7 +275,7 @@ Partial Public Class readResumes
         Dim i As Integer
 
 
-        Dim FilteringOb As x = New x()
+        Dim FilteringOb As SharedData = New SharedData()
         Dim objdataview As DataView = DataGrid1.DataSource
         FilteringOb.setview(objdataview)
         objdataview = FilteringOb.getdataview
@@ -467,7 +466,7 @@ repeatthissortingrituals:
 
     End Function
 
-    Private Sub Button5btnImportListToExcel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button5btnImportListToExcel.Click
+    Private Sub btnImportListToExcel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnImportListToExcel.Click
         Dim excelpath As String
         Dim dialogexcel As OpenFileDialog
         dialogexcel = New OpenFileDialog()
@@ -605,7 +604,7 @@ repeatthissortingrituals:
         End If
 
         Dim bringlist As New ArrayList
-        Dim myobhj As GENERATE_EXCEL_KEYWORDS_EXPORT
+        Dim keywordExport As GENERATE_EXCEL_KEYWORDS_EXPORT
         Dim i As Integer
 
         For i = 0 To ListBox2.Items.Count - 1
@@ -622,8 +621,8 @@ repeatthissortingrituals:
 
         ' An empty name means the save dialog was cancelled, so nothing is written.
         If excelfilename <> "" Then
-            myobhj = New GENERATE_EXCEL_KEYWORDS_EXPORT
-            myobhj.GENERATE_EXCEL(bringlist, FUNCTIONNM, excelfilename)
+            keywordExport = New GENERATE_EXCEL_KEYWORDS_EXPORT
+            keywordExport.GENERATE_EXCEL(bringlist, FUNCTIONNM, excelfilename)
         End If
 
     End Sub

@@ -4,8 +4,8 @@ Imports System
 Partial Public Class readResumes
     Inherits System.Windows.Forms.Form
     Private Sub btnHighlightd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHighlightd.Click
-        Dim FILEPATH2, PhotoName, CHEKK, MSGTEXT As String
-        Dim XX As Integer
+        Dim FILEPATH2, FileType, category, MSGTEXT As String
+        Dim lastCheckedRow As Integer
         Try
             ' The button stays disabled until the handler ends, and DoEvents lets the disabled
             ' state paint before the long work starts.
@@ -20,31 +20,31 @@ Partial Public Class readResumes
             ' Highlighted copies older than 30 minutes by creation time are deleted on each click.
             ' A copy made at 10:00 survives until the first click after 10:30.
             If Directory.Exists(FILEPATH & "\" & "HIGHLIGHTEDRESUME") Then
-                Dim Fi As String()
-                Fi = Directory.GetFiles(FILEPATH & "\" & "HIGHLIGHTEDRESUME")
+                Dim oldCopies As String()
+                oldCopies = Directory.GetFiles(FILEPATH & "\" & "HIGHLIGHTEDRESUME")
 
-                For Two As Integer = 0 To UBound(Fi)
-                    Dim DT As DateTime = File.GetCreationTime(Fi(Two))
-                    If DT.AddMinutes(30) < Now Then File.Delete(Fi(Two))
+                For fileIndex As Integer = 0 To UBound(oldCopies)
+                    Dim DT As DateTime = File.GetCreationTime(oldCopies(fileIndex))
+                    If DT.AddMinutes(30) < Now Then File.Delete(oldCopies(fileIndex))
                 Next
             Else
                 Directory.CreateDirectory(FILEPATH & "\" & "HIGHLIGHTEDRESUME")
             End If
 
-            ' Counts the checked rows. XX ends on the last checked one, and only that résumé is
+            ' Counts the checked rows. lastCheckedRow ends on the last checked one, and only that résumé is
             ' highlighted even when several are checked.
             Dim RCHK As Integer = 0
             For UD = 0 To ROWCOUNT - 1
                 ' Column 0 holds the check box. ROWCOUNT must not exceed the grid's row count.
                 If DataGrid1.Item(UD, 0) = True Then
                     RCHK = RCHK + 1
-                    XX = UD
+                    lastCheckedRow = UD
                 End If
             Next
             If RCHK > 0 Then
-                If DataGrid1.Item(XX, 0) = True Then
+                If DataGrid1.Item(lastCheckedRow, 0) = True Then
                     ' Column 3 holds the résumé's full path.
-                    FILEPATH1 = DataGrid1.Item(XX, 3)
+                    FILEPATH1 = DataGrid1.Item(lastCheckedRow, 3)
                     If File.Exists(FILEPATH1) Then
                         Dim strArr As String() = Nothing
                         ' The extension is the text after the last dot, upper-cased:
@@ -52,7 +52,7 @@ Partial Public Class readResumes
                         strArr = FILEPATH1.Split(".")
 
                         L = strArr.Length - 1
-                        PhotoName = strArr(L).ToUpper.ToString.Trim
+                        FileType = strArr(L).ToUpper.ToString.Trim
 
                         ' Only a file whose attributes are exactly Hidden plus Archive is skipped.
                         ' A hidden file with any other flag set is read.
@@ -62,7 +62,7 @@ Partial Public Class readResumes
                                     Dim RDR As StreamReader = File.OpenText(FILEPATH1)
                                     ' Line feeds become <br> so a text résumé keeps its line
                                     ' breaks once written out as HTML.
-                                    If PhotoName = "TXT" Then
+                                    If FileType = "TXT" Then
                                         strr = RDR.ReadToEnd
                                         strr = strr.Replace(vbLf, "<br>")
                                     Else
@@ -86,10 +86,10 @@ Partial Public Class readResumes
                                 strr = Regex.Replace(strr, "\n|\b|\t|\r|\u0015|\*|[(]|", "")
 
 
-                                ' Both branches load the keywords for FID the same way; only CHEKK
+                                ' Both branches load the keywords for FID the same way; only category
                                 ' differs.
                                 If FID <= 100 Then
-                                    CHEKK = "NONIT"
+                                    category = "NONIT"
                                     Dim dsnonitkeyword As DataSet = New DataSet
                                     dsnonitkeyword = objdbfunctions.GETALLKEYWORDS_WITHWEIGHTS(FID)
                                     For I = 0 To dsnonitkeyword.Tables(0).Rows.Count - 1
@@ -102,7 +102,7 @@ Partial Public Class readResumes
                                     phrstr = phrstr.Substring(1, phrstr.Length - 1)
                                     str = phrstr
                                 Else
-                                    CHEKK = "IT"
+                                    category = "IT"
                                     Dim dsitkeyword As DataSet = New DataSet
                                     dsitkeyword = objdbfunctions.GETALLKEYWORDS_WITHWEIGHTS(FID)
                                     For I = 0 To dsitkeyword.Tables(0).Rows.Count - 1
@@ -154,7 +154,7 @@ Partial Public Class readResumes
 
                         ' Word and RTF files are searched as the HTML Word puts on the clipboard,
                         ' not as raw file text.
-                        If PhotoName = "DOC" Or PhotoName = "RTF" Then
+                        If FileType = "DOC" Or FileType = "RTF" Then
 
                             Dim wrd As Word.Application = New Word.ApplicationClass
                             Dim DOC As Word.Document
@@ -165,7 +165,6 @@ Partial Public Class readResumes
 
                                 ' Copying replaces whatever the user had on the clipboard.
                                 wrd.Selection.Range.Copy()
-                                Dim doobj As IDataObject = Clipboard.GetDataObject()
                                 Dim myhead, my1, my2 As String
                                 my2 = Me.GetClipboardText
 
@@ -185,45 +184,45 @@ Partial Public Class readResumes
                                 my2 = my1
 
                                 If str <> "" Then
-                                    Dim tst As String() 'Declaring an array
-                                    Dim Twostrings, afterstring As String
-                                    Dim Fstring, B_String, AftString, Bo1 As String
-                                    tst = str.Split(",") 'Assigning the delimiter
-                                    tst = TEMPSORTER(tst) 'For Sorting
+                                    Dim keywordArray As String() 'Declaring an array
+                                    Dim linkStart, afterstring As String
+                                    Dim Fstring, B_String, AftString, BeforeString As String
+                                    keywordArray = str.Split(",") 'Assigning the delimiter
+                                    keywordArray = TEMPSORTER(keywordArray) 'For Sorting
                                     ' The link template has an empty article name. The keyword is
                                     ' spliced in after the base address only when a match is
                                     ' linked.
-                                    Twostrings = "<a href=" & Chr(34) & "http://en.wikipedia.org/wiki/" & Chr(34) & "target =_blank><b><i><font color=red>"
+                                    linkStart = "<a href=" & Chr(34) & "http://en.wikipedia.org/wiki/" & Chr(34) & "target =_blank><b><i><font color=red>"
                                     afterstring = "</font></i></b></a>"
-                                    Dim One, Two, Three As Integer
-                                    For One = 0 To tst.Length - 1
-                                        Fstring = tst(One).ToString.ToUpper.Trim
-                                        Two = 1
+                                    Dim keywordIndex, searchStart, matchStart As Integer
+                                    For keywordIndex = 0 To keywordArray.Length - 1
+                                        Fstring = keywordArray(keywordIndex).ToString.ToUpper.Trim
+                                        searchStart = 1
                                         Do
                                             ' InStr is 1-based and ignores case here, so "java" in
                                             ' the résumé matches the keyword "JAVA".
-                                            Three = InStr(Two, my2, Fstring, CompareMethod.Text)
-                                            If Three = 0 Then Exit Do
-                                            ' Bo1 and AftString split my2 around the match. For
-                                            ' "ab SQL cd" and "SQL": Three = 4, Bo1 = "ab ",
+                                            matchStart = InStr(searchStart, my2, Fstring, CompareMethod.Text)
+                                            If matchStart = 0 Then Exit Do
+                                            ' BeforeString and AftString split my2 around the match. For
+                                            ' "ab SQL cd" and "SQL": matchStart = 4, BeforeString = "ab ",
                                             ' AftString = " cd".
-                                            B_String = my2.Substring(Three - 1, Fstring.Length)
-                                            Bo1 = my2.Substring(0, Three - 1)
-                                            AftString = my2.Substring(Three - 1 + B_String.Length, my2.Length - Three - B_String.Length + 1)
-                                            Dim IUYT As Short = 0
+                                            B_String = my2.Substring(matchStart - 1, Fstring.Length)
+                                            BeforeString = my2.Substring(0, matchStart - 1)
+                                            AftString = my2.Substring(matchStart - 1 + B_String.Length, my2.Length - matchStart - B_String.Length + 1)
+                                            Dim matchPlace As Short = 0
 
                                             ' Scans backward from the match for the nearest tag
                                             ' bracket. A ">" found first means the match sits in
                                             ' text between tags (1), and a "<" found first means
-                                            ' it is inside a tag (2). With neither, IUYT stays 0
+                                            ' it is inside a tag (2). With neither, matchPlace stays 0
                                             ' and the match is left unlinked.
-                                            For XY As Integer = 1 To Three - 1
-                                                If Bo1.Substring(Three - 1 - XY, 1) = ">" Or Bo1.Substring(Three - 1 - XY, 1) = "<" Then
-                                                    If Bo1.Substring(Three - 1 - XY, 1) = ">" Then
-                                                        IUYT = 1
+                                            For XY As Integer = 1 To matchStart - 1
+                                                If BeforeString.Substring(matchStart - 1 - XY, 1) = ">" Or BeforeString.Substring(matchStart - 1 - XY, 1) = "<" Then
+                                                    If BeforeString.Substring(matchStart - 1 - XY, 1) = ">" Then
+                                                        matchPlace = 1
                                                         Exit For
-                                                    ElseIf Bo1.Substring(Three - 1 - XY, 1) = "<" Then
-                                                        IUYT = 2
+                                                    ElseIf BeforeString.Substring(matchStart - 1 - XY, 1) = "<" Then
+                                                        matchPlace = 2
                                                         Exit For
                                                     End If
                                                 End If
@@ -231,50 +230,50 @@ Partial Public Class readResumes
 
                                             ' A match at the very start has nothing before it and
                                             ' counts as outside a tag.
-                                            If Bo1.Length = 0 Then IUYT = 1
+                                            If BeforeString.Length = 0 Then matchPlace = 1
 
-                                            If IUYT = 1 Then
-30:                                             IUYT = 0
+                                            If matchPlace = 1 Then
+30:                                             matchPlace = 0
                                                 ' Scans forward for the nearest bracket. A "<" found
                                                 ' first confirms text content (1), and a ">" found
                                                 ' first means the match is inside a tag (2). A
-                                                ' non-empty tail with no bracket leaves IUYT at 0,
+                                                ' non-empty tail with no bracket leaves matchPlace at 0,
                                                 ' so no link is made.
                                                 For XY As Integer = 0 To AftString.Length - 1
                                                     If AftString.Substring(XY, 1) = ">" Or AftString.Substring(XY, 1) = "<" Then
                                                         If AftString.Substring(XY, 1) = ">" Then
-                                                            IUYT = 2
+                                                            matchPlace = 2
                                                             Exit For
                                                         ElseIf AftString.Substring(XY, 1) = "<" Then
-                                                            IUYT = 1
+                                                            matchPlace = 1
                                                             Exit For
                                                         End If
                                                     End If
                                                 Next
 
                                                 ' A match at the very end counts as outside a tag.
-                                                If AftString.Length = 0 Then IUYT = 1
+                                                If AftString.Length = 0 Then matchPlace = 1
                                                 ' A letter, digit or underscore beside the match
                                                 ' makes it part of a longer word, and the link's
                                                 ' closing tags after it put it inside a link made
                                                 ' already: neither is linked.
-                                                If Regex.IsMatch(Bo1, "\w\z") Or Regex.IsMatch(AftString, "^(\w|[^<>]*" & Regex.Escape(afterstring) & ")") Then IUYT = 0
+                                                If Regex.IsMatch(BeforeString, "\w\z") Or Regex.IsMatch(AftString, "^(\w|[^<>]*" & Regex.Escape(afterstring) & ")") Then matchPlace = 0
 
-                                                If IUYT = 1 Then
-10:                                                 Twostrings = Twostrings.Replace("http://en.wikipedia.org/wiki/", "http://en.wikipedia.org/wiki/" & Fstring)
+                                                If matchPlace = 1 Then
+10:                                                 linkStart = linkStart.Replace("http://en.wikipedia.org/wiki/", "http://en.wikipedia.org/wiki/" & Fstring)
                                                     ' The matched text is replaced by the upper-cased
                                                     ' keyword, so the résumé's own casing is lost inside
                                                     ' each link.
-                                                    my2 = Bo1 & Twostrings & Fstring & afterstring & AftString
+                                                    my2 = BeforeString & linkStart & Fstring & afterstring & AftString
                                                     ' Restores the empty-article template so the next
                                                     ' match does not inherit this keyword's article
                                                     ' name.
-                                                    Twostrings = "<a href=" & Chr(34) & "http://en.wikipedia.org/wiki/" & Chr(34) & "target =_blank><b><i><font color=red>"
+                                                    linkStart = "<a href=" & Chr(34) & "http://en.wikipedia.org/wiki/" & Chr(34) & "target =_blank><b><i><font color=red>"
                                                 End If
                                             End If
                                             ' The search goes on past the link, or past the
                                             ' match where none was made.
-20:                                         If IUYT = 1 Then Two = Three + Twostrings.Length + B_String.Length + afterstring.Length Else Two = Three + B_String.Length
+20:                                         If matchPlace = 1 Then searchStart = matchStart + linkStart.Length + B_String.Length + afterstring.Length Else searchStart = matchStart + B_String.Length
                                         Loop
 
                                     Next
@@ -304,74 +303,74 @@ Partial Public Class readResumes
 
                         ' Extensions other than DOC, RTF, HTML, HTM and TXT produce no output and
                         ' no message.
-                        If PhotoName = "HTML" Or PhotoName = "HTM" Or PhotoName = "TXT" Then
+                        If FileType = "HTML" Or FileType = "HTM" Or FileType = "TXT" Then
 
                             If str <> "" Then
-                                Dim tst As String() 'Declaring an array
-                                Dim Twostrings, afterstring As String
-                                Dim Fstring, B_String, AftString, Bo1 As String
-                                tst = str.Split(",") 'Assigning the delimiter
-                                tst = TEMPSORTER(tst) 'For Sorting
-                                Twostrings = "<a href=" & Chr(34) & "http://en.wikipedia.org/wiki/" & Chr(34) & "target =_blank><b><i><font color=red>"
+                                Dim keywordArray As String() 'Declaring an array
+                                Dim linkStart, afterstring As String
+                                Dim Fstring, B_String, AftString, BeforeString As String
+                                keywordArray = str.Split(",") 'Assigning the delimiter
+                                keywordArray = TEMPSORTER(keywordArray) 'For Sorting
+                                linkStart = "<a href=" & Chr(34) & "http://en.wikipedia.org/wiki/" & Chr(34) & "target =_blank><b><i><font color=red>"
                                 afterstring = "</font></i></b></a>"
-                                For I = 0 To tst.Length - 1
-                                    Fstring = tst(I).ToString.ToUpper.Trim
+                                For I = 0 To keywordArray.Length - 1
+                                    Fstring = keywordArray(I).ToString.ToUpper.Trim
                                     UD = 1
                                     Do
                                         L = InStr(UD, PHRTORET, Fstring, CompareMethod.Text)
                                         If L = 0 Then Exit Do
                                         B_String = PHRTORET.Substring(L - 1, Fstring.Length)
-                                        Bo1 = PHRTORET.Substring(0, L - 1)
+                                        BeforeString = PHRTORET.Substring(0, L - 1)
                                         AftString = PHRTORET.Substring(L - 1 + B_String.Length, PHRTORET.Length - L - B_String.Length + 1)
-                                        Dim IUYT As Short = 0
+                                        Dim matchPlace As Short = 0
 
                                         For M = 1 To L - 1
-                                            If Bo1.Substring(L - 1 - M, 1) = ">" Or Bo1.Substring(L - 1 - M, 1) = "<" Then
-                                                If Bo1.Substring(L - 1 - M, 1) = ">" Then
-                                                    IUYT = 1
+                                            If BeforeString.Substring(L - 1 - M, 1) = ">" Or BeforeString.Substring(L - 1 - M, 1) = "<" Then
+                                                If BeforeString.Substring(L - 1 - M, 1) = ">" Then
+                                                    matchPlace = 1
                                                     Exit For
-                                                ElseIf Bo1.Substring(L - 1 - M, 1) = "<" Then
-                                                    IUYT = 2
+                                                ElseIf BeforeString.Substring(L - 1 - M, 1) = "<" Then
+                                                    matchPlace = 2
                                                     Exit For
                                                 End If
                                             End If
                                         Next
 
-                                        If Bo1.Length = 0 Then IUYT = 1
+                                        If BeforeString.Length = 0 Then matchPlace = 1
 
-                                        If IUYT = 1 Then
-60:                                         IUYT = 0
+                                        If matchPlace = 1 Then
+60:                                         matchPlace = 0
                                             For M = 0 To AftString.Length - 1
                                                 If AftString.Substring(M, 1) = ">" Or AftString.Substring(M, 1) = "<" Then
                                                     If AftString.Substring(M, 1) = ">" Then
-                                                        IUYT = 2
+                                                        matchPlace = 2
                                                         Exit For
                                                     ElseIf AftString.Substring(M, 1) = "<" Then
-                                                        IUYT = 1
+                                                        matchPlace = 1
                                                         Exit For
                                                     End If
                                                 End If
                                             Next
-                                            If AftString.Length = 0 Then IUYT = 1
-                                            If Regex.IsMatch(Bo1, "\w\z") Or Regex.IsMatch(AftString, "^(\w|[^<>]*" & Regex.Escape(afterstring) & ")") Then IUYT = 0
-                                            If IUYT = 1 Then
-40:                                             Twostrings = Twostrings.Replace("http://en.wikipedia.org/wiki/", "http://en.wikipedia.org/wiki/" & Fstring)
-                                                PHRTORET = Bo1 & Twostrings & Fstring & afterstring & AftString
-                                                Twostrings = "<a href=" & Chr(34) & "http://en.wikipedia.org/wiki/" & Chr(34) & "target =_blank><b><i><font color=red>"
+                                            If AftString.Length = 0 Then matchPlace = 1
+                                            If Regex.IsMatch(BeforeString, "\w\z") Or Regex.IsMatch(AftString, "^(\w|[^<>]*" & Regex.Escape(afterstring) & ")") Then matchPlace = 0
+                                            If matchPlace = 1 Then
+40:                                             linkStart = linkStart.Replace("http://en.wikipedia.org/wiki/", "http://en.wikipedia.org/wiki/" & Fstring)
+                                                PHRTORET = BeforeString & linkStart & Fstring & afterstring & AftString
+                                                linkStart = "<a href=" & Chr(34) & "http://en.wikipedia.org/wiki/" & Chr(34) & "target =_blank><b><i><font color=red>"
                                             End If
                                         End If
-50:                                     If IUYT = 1 Then UD = L + Twostrings.Length + B_String.Length + afterstring.Length Else UD = L + B_String.Length
+50:                                     If matchPlace = 1 Then UD = L + linkStart.Length + B_String.Length + afterstring.Length Else UD = L + B_String.Length
                                     Loop
                                 Next
                             End If
                             ' Text résumés are saved with an .HTML extension so the browser
                             ' renders the <br> tags and links: "notes.txt" becomes "notes.HTML".
-                            If PhotoName = "TXT" Then
-                                PhotoName = "HTML"
+                            If FileType = "TXT" Then
+                                FileType = "HTML"
                             End If
 
 
-                            FILEPATH2 = FILEPATH & "HIGHLIGHTEDRESUME" & Path.DirectorySeparatorChar & BASENAME & "." & PhotoName
+                            FILEPATH2 = FILEPATH & "HIGHLIGHTEDRESUME" & Path.DirectorySeparatorChar & BASENAME & "." & FileType
 
                             If File.Exists(FILEPATH2) Then File.Delete(FILEPATH2)
                             Dim sw As StreamWriter = File.CreateText(FILEPATH2)
@@ -406,8 +405,7 @@ happyending:
     ''' clipboard. It is also Nothing when none of the three formats is present.
     ''' </summary>
     Public Function GetClipboardText() As String
-        Dim doobj As IDataObject = Clipboard.GetDataObject()
-        Dim dt As IDataObject = doobj
+        Dim dt As IDataObject = Clipboard.GetDataObject()
         If dt.GetDataPresent(DataFormats.Rtf) Then
             Return dt.GetData(DataFormats.Html)
         ElseIf dt.GetDataPresent(DataFormats.Html) Then

@@ -17,7 +17,7 @@ Partial Public Class readResumes
         toolTipLabel1.AutoPopDelay = 25000
         toolTipLabel1.InitialDelay = 0
         Dim TTLABEL1 As String = createTooltipImportExcel()
-        toolTipLabel1.SetToolTip(Button5btnImportListToExcel, TTLABEL1)
+        toolTipLabel1.SetToolTip(btnImportListToExcel, TTLABEL1)
         TTLABEL1 = createTooltipExportExcel()
         toolTipLabel1.SetToolTip(btnExportListToExcel, TTLABEL1)
         TTLABEL1 = createTooltipgetIntoExcel()
@@ -51,10 +51,10 @@ Partial Public Class readResumes
     End Sub
 
     Private Sub btnOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpen.Click
-        Dim try1 As Integer = objdbfunctions.GET_RESUME_COUNTER()
+        Dim resumeCounter As Integer = objdbfunctions.GET_RESUME_COUNTER()
         ' Below 10000 processed resumes a new search is allowed. At 10000 or more the file buttons
         ' stay hidden and the count is shown instead.
-        If (try1 < 10000) Then
+        If (resumeCounter < 10000) Then
             CLEARALLDATA()
             setnewctr(0, True)
             pnlResumeProcessedConter.Visible = False
@@ -63,7 +63,7 @@ Partial Public Class readResumes
             btnFiles.Visible = False
             btnfolder.Visible = False
             pnlResumeProcessedConter.Visible = True
-            txtResumeProcessedCounter.Text = CStr(try1)
+            txtResumeProcessedCounter.Text = CStr(resumeCounter)
         End If
 
     End Sub
@@ -164,7 +164,6 @@ Partial Public Class readResumes
         Dim view1 As DataView
         Dim systemdate As Date
         Dim dateString As String
-        Dim FIDOBJ As Object
         Dim R As Integer
 
         Dim table1 As DataTable = getresumeDatatable()
@@ -275,12 +274,11 @@ Partial Public Class readResumes
         dateString.Replace("#", "")
         dateString.Replace("AM", "")
         dateString.Replace("PM", "")
-        FIDOBJ = FID
         Dim SearchData As String = ds.GetXml()
         ' OPEN is a display-only checkbox state and is left out of the stored search XML.
         SearchData = SearchData.Replace("<OPEN>false</OPEN>", "")
         SearchData = SearchData.Replace("<OPEN>true</OPEN>", "")
-        Dim NEWSEARCHID As Integer = objdbfunctions.INSERT_INTO_SEARCHDATA(SearchData, dateString, CInt(FIDOBJ))
+        Dim NEWSEARCHID As Integer = objdbfunctions.INSERT_INTO_SEARCHDATA(SearchData, dateString, FID)
         ' A zero id leaves SEARCHID at its previous value.
         If (NEWSEARCHID <> 0) Then
             SEARCHID = NEWSEARCHID
@@ -331,14 +329,10 @@ Partial Public Class readResumes
                     Next
                     Return aryEmails(0)
                 Else
-                    Dim strdummyarray(1) As String
-                    strdummyarray(0) = ""
-                    Return strdummyarray(0)
+                    Return ""
                 End If
             Else
-                Dim strdummyarray(1) As String
-                strdummyarray(0) = ""
-                Return strdummyarray(0)
+                Return ""
             End If
         Catch ex As Exception
             Return ""
@@ -407,10 +401,10 @@ Partial Public Class readResumes
         Else
             resumeweight = "0"
         End If
-        Dim strarrretAllocatedSpots(2) As String
-        strarrretAllocatedSpots(0) = resumeweight
-        strarrretAllocatedSpots(1) = output
-        Return (strarrretAllocatedSpots)
+        Dim keywordResult(2) As String
+        keywordResult(0) = resumeweight
+        keywordResult(1) = output
+        Return (keywordResult)
     End Function
 
 

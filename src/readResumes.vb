@@ -112,7 +112,7 @@ Partial Public Class readResumes
     Friend WithEvents BTNCUSTOM As System.Windows.Forms.Button
     Friend WithEvents lblinfo As System.Windows.Forms.Label
     Friend WithEvents lstmasterlist As System.Windows.Forms.ListBox
-    Friend WithEvents Button5btnImportListToExcel As System.Windows.Forms.Button
+    Friend WithEvents btnImportListToExcel As System.Windows.Forms.Button
     Friend WithEvents ListBox2 As System.Windows.Forms.ListBox
     Friend WithEvents grpReindex As System.Windows.Forms.GroupBox
     Friend WithEvents grpreindexinfo As System.Windows.Forms.GroupBox

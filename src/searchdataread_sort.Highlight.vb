@@ -37,24 +37,24 @@ Partial Public Class searchdataread_sort
             Dim I As Integer
             Dim arrfilename() As String
 
-            Dim S_UMREMOVEDUP As DataSet
+            Dim dsNonItKeywords As DataSet
             Dim newfilenm As String
             Dim wordapp As Word.Application
             Dim worddoc As Word.Document
             Dim SPLITKEYWORDS() As String
-            Dim oraw_Data As IDataObject
+            Dim clipboardData As IDataObject
             Dim temptxt As String
             Dim bodytext As String
-            Dim blnobj As Short
+            Dim matchPlace As Short
             Dim pickresult As String
             Dim pickresult2 As String
             Dim bodytext2 As String
-            Dim string_S_UM As String
+            Dim keywordList As String
             Dim tmpstr As String
-            Dim MonsterName As String
-            Dim Mode As String
-            Dim cm4 As Integer
-            Dim ADHIC As String
+            Dim category As String
+            Dim FileType As String
+            Dim keywordIndex As Integer
+            Dim programPath As String
             Dim objstream As System.IO.StreamWriter
 
             Dim searhstring As String
@@ -62,7 +62,7 @@ Partial Public Class searchdataread_sort
             Dim outt As String
             Dim tmpstr4 As String
             Dim Tempwcnt, TempOBJ As Integer
-            Dim S_UMREMOVEDUP2 As DataSet
+            Dim dsItKeywords As DataSet
             ' Counts the ticked rows (column 0) and keeps the index of the last one. With several
             ' ticked, only that last row is processed.
             For d As Integer = 0 To ROWCOUNT - 1
@@ -82,7 +82,7 @@ Partial Public Class searchdataread_sort
                         ' output.
                         Splitup = filename.Split(".")
                         index = Splitup.Length - 1
-                        Mode = Splitup(index).ToUpper.ToString.Trim
+                        FileType = Splitup(index).ToUpper.ToString.Trim
                         ' Only a file whose attributes are exactly Hidden plus Archive is skipped:
                         ' no copy is written. Hidden alone, or Hidden with ReadOnly, still passes.
                         If Not System.IO.File.GetAttributes(filename) = (System.IO.FileAttributes.Hidden Or System.IO.FileAttributes.Archive) Then
@@ -90,7 +90,7 @@ Partial Public Class searchdataread_sort
                                 Try
 
                                     Dim sri As System.IO.StreamReader = System.IO.File.OpenText(filename)
-                                    If Mode = "TXT" Then
+                                    If FileType = "TXT" Then
                                         ' Encoding keeps the text's own angle brackets from
                                         ' looking like tags, so the later bracket scan sees only
                                         ' the inserted tags. It must come before the <br>
@@ -118,16 +118,16 @@ Partial Public Class searchdataread_sort
                                 bodytext = System.Text.RegularExpressions.Regex.Replace(bodytext, "\n|\b|\t|\r|" & Chr(21) & "|\*|[(]|", "")
 
                                 ' Both branches run the same lookup with FIDHIGH. The id only
-                                ' decides whether MonsterName is NONIT (100 or less) or IT.
+                                ' decides whether category is NONIT (100 or less) or IT.
                                 If FIDHIGH <= 100 Then
-                                    MonsterName = "NONIT"
-                                    S_UMREMOVEDUP = New DataSet
+                                    category = "NONIT"
+                                    dsNonItKeywords = New DataSet
 
-                                    S_UMREMOVEDUP = objdbfunctions.GETALLKEYWORDS_WITHWEIGHTS(FIDHIGH)
-                                    For rowcounter = 0 To S_UMREMOVEDUP.Tables(0).Rows.Count - 1
+                                    dsNonItKeywords = objdbfunctions.GETALLKEYWORDS_WITHWEIGHTS(FIDHIGH)
+                                    For rowcounter = 0 To dsNonItKeywords.Tables(0).Rows.Count - 1
 
 
-                                        exprkeywordsbyweightage = exprkeywordsbyweightage + "," & S_UMREMOVEDUP.Tables(0).Rows(rowcounter).Item("KEYWORDNM")
+                                        exprkeywordsbyweightage = exprkeywordsbyweightage + "," & dsNonItKeywords.Tables(0).Rows(rowcounter).Item("KEYWORDNM")
 
                                     Next
                                     ' Drops the leading comma the loop adds: rows SQL and VB give
@@ -135,18 +135,18 @@ Partial Public Class searchdataread_sort
                                     ' Nothing, this call throws, and the outer handler shows the
                                     ' error.
                                     exprkeywordsbyweightage = exprkeywordsbyweightage.Substring(1, exprkeywordsbyweightage.Length - 1)
-                                    string_S_UM = exprkeywordsbyweightage
+                                    keywordList = exprkeywordsbyweightage
                                 Else
-                                    MonsterName = "IT"
-                                    S_UMREMOVEDUP2 = New DataSet
-                                    S_UMREMOVEDUP2 = objdbfunctions.GETALLKEYWORDS_WITHWEIGHTS(FIDHIGH)
-                                    For rowcounter = 0 To S_UMREMOVEDUP2.Tables(0).Rows.Count - 1
+                                    category = "IT"
+                                    dsItKeywords = New DataSet
+                                    dsItKeywords = objdbfunctions.GETALLKEYWORDS_WITHWEIGHTS(FIDHIGH)
+                                    For rowcounter = 0 To dsItKeywords.Tables(0).Rows.Count - 1
 
-                                        EXPRkeywordsbyweightage2 = EXPRkeywordsbyweightage2 + "," & S_UMREMOVEDUP2.Tables(0).Rows(rowcounter).Item("KEYWORDNM")
+                                        EXPRkeywordsbyweightage2 = EXPRkeywordsbyweightage2 + "," & dsItKeywords.Tables(0).Rows(rowcounter).Item("KEYWORDNM")
 
                                     Next
                                     EXPRkeywordsbyweightage2 = EXPRkeywordsbyweightage2.Substring(1, EXPRkeywordsbyweightage2.Length - 1)
-                                    string_S_UM = EXPRkeywordsbyweightage2
+                                    keywordList = EXPRkeywordsbyweightage2
 
                                 End If
 
@@ -154,7 +154,7 @@ Partial Public Class searchdataread_sort
                         Else
                             GoTo 100
                         End If
-                        ADHIC = DACONNECTION.apathfinder
+                        programPath = DACONNECTION.apathfinder
                         arrfilename = filename.Split(System.IO.Path.DirectorySeparatorChar)
                         newfilenm = arrfilename(arrfilename.Length - 1).ToString.Trim
                         arrfilename = Nothing
@@ -169,7 +169,7 @@ Partial Public Class searchdataread_sort
                                 newfilenm = newfilenm + "." + arrfilename(I).ToString.Trim
                             End If
                         Next
-                        If Mode = "DOC" Or Mode = "RTF" Then
+                        If FileType = "DOC" Or FileType = "RTF" Then
 
                             wordapp = New Word.Application
 
@@ -181,7 +181,7 @@ Partial Public Class searchdataread_sort
                                 ' HTML form of this copy is what gets highlighted.
                                 wordapp.Selection.Range.Copy()
 
-                                oraw_Data = Clipboard.GetDataObject
+                                clipboardData = Clipboard.GetDataObject
 
                                 ''''''GET CLIPBOARD TEXT CONTAINING COMPLETE RESUME TEXT WITH HTML TAGS:
                                 temptxt = GetClipboardText()
@@ -200,22 +200,22 @@ Partial Public Class searchdataread_sort
 
 
                                 temptxt = strcut
-                                If string_S_UM <> "" Then
+                                If keywordList <> "" Then
 
                                     ' Splitting on commas means a keyword that itself holds a
                                     ' comma is searched for in pieces.
-                                    SPLITKEYWORDS = string_S_UM.Split(",")
+                                    SPLITKEYWORDS = keywordList.Split(",")
                                     SPLITKEYWORDS = TEMPSORTER(SPLITKEYWORDS)
 
                                     pickresult = "<a href=" & Chr(34) & "http://en.wikipedia.org/wiki/" & Chr(34) & "target =_blank><b><i><font color=red>"
                                     pickresult2 = "</font></i></b></a>"
 
 
-                                    For cm4 = 0 To SPLITKEYWORDS.Length - 1
+                                    For keywordIndex = 0 To SPLITKEYWORDS.Length - 1
                                         ' CompareMethod.Text makes matching case-insensitive. The
                                         ' upper-cased keyword is what gets written back, so every
                                         ' highlighted word appears in capitals.
-                                        searhstring = SPLITKEYWORDS(cm4).ToString.ToUpper.Trim
+                                        searhstring = SPLITKEYWORDS(keywordIndex).ToString.ToUpper.Trim
                                         imark = 1
                                         While True
 
@@ -233,7 +233,7 @@ Partial Public Class searchdataread_sort
                                                 ' 5–7, and the suffix has 20 - 6 - 3 + 1 = 12
                                                 ' characters.
                                                 tmpstr4 = temptxt.Substring(TempOBJ - 1 + outt.Length, temptxt.Length - TempOBJ - outt.Length + 1)
-                                                blnobj = 0
+                                                matchPlace = 0
 
                                                 For Tempwcnt = 1 To TempOBJ - 1
 
@@ -245,11 +245,11 @@ Partial Public Class searchdataread_sort
                                                     If tmpstr.Substring(TempOBJ - 1 - Tempwcnt, 1) = ">" Or tmpstr.Substring(TempOBJ - 1 - Tempwcnt, 1) = "<" Then
 
                                                         If tmpstr.Substring(TempOBJ - 1 - Tempwcnt, 1) = ">" Then
-                                                            blnobj = 1
+                                                            matchPlace = 1
                                                             Exit For
 
                                                         ElseIf tmpstr.Substring(TempOBJ - 1 - Tempwcnt, 1) = "<" Then
-                                                            blnobj = 2
+                                                            matchPlace = 2
                                                             Exit For
 
                                                         End If
@@ -260,27 +260,27 @@ Partial Public Class searchdataread_sort
                                                 ' A match at position 1 has no prefix and counts as
                                                 ' outside any tag.
                                                 If tmpstr.Length = 0 Then
-                                                    blnobj = 1
+                                                    matchPlace = 1
                                                 End If
-                                                If blnobj = 1 Then
-30:                                                 blnobj = 0
+                                                If matchPlace = 1 Then
+30:                                                 matchPlace = 0
 
                                                     For Tempwcnt = 0 To tmpstr4.Length - 1
 
                                                         ' Walks forward from the end of the match. The
                                                         ' nearest bracket must be "<", or there must be
-                                                        ' none, for the match to be wrapped. Only blnobj = 1
+                                                        ' none, for the match to be wrapped. Only matchPlace = 1
                                                         ' after both scans leads to a link.
                                                         If tmpstr4.Substring(Tempwcnt, 1) = ">" Or tmpstr4.Substring(Tempwcnt, 1) = "<" Then
 
 
                                                             If tmpstr4.Substring(Tempwcnt, 1) = ">" Then
 
-                                                                blnobj = 2
+                                                                matchPlace = 2
                                                                 Exit For
 
                                                             ElseIf tmpstr4.Substring(Tempwcnt, 1) = "<" Then
-                                                                blnobj = 1
+                                                                matchPlace = 1
                                                                 Exit For
 
                                                             End If
@@ -289,13 +289,13 @@ Partial Public Class searchdataread_sort
                                                     Next
                                                     ' A match at the very end has no suffix and counts
                                                     ' as followed by text.
-                                                    If tmpstr4.Length = 0 Then blnobj = 1
+                                                    If tmpstr4.Length = 0 Then matchPlace = 1
                                                     ' A letter, digit or underscore beside the match
                                                     ' makes it part of a longer word, and the link's
                                                     ' closing tags after it put it inside a link
                                                     ' made already: neither is linked.
-                                                    If System.Text.RegularExpressions.Regex.IsMatch(tmpstr, "\w\z") Or System.Text.RegularExpressions.Regex.IsMatch(tmpstr4, "^(\w|[^<>]*" & System.Text.RegularExpressions.Regex.Escape(pickresult2) & ")") Then blnobj = 0
-                                                    If blnobj = 1 Then
+                                                    If System.Text.RegularExpressions.Regex.IsMatch(tmpstr, "\w\z") Or System.Text.RegularExpressions.Regex.IsMatch(tmpstr4, "^(\w|[^<>]*" & System.Text.RegularExpressions.Regex.Escape(pickresult2) & ")") Then matchPlace = 0
+                                                    If matchPlace = 1 Then
 
 10:                                                     pickresult = pickresult.Replace("http://en.wikipedia.org/wiki/", "http://en.wikipedia.org/wiki/" + searhstring)
                                                         temptxt = tmpstr & pickresult & searhstring & pickresult2 & tmpstr4
@@ -312,14 +312,14 @@ Partial Public Class searchdataread_sort
 
                                                 ' The search goes on past the link, or past the
                                                 ' match where none was made.
-20:                                             If blnobj = 1 Then imark = TempOBJ + pickresult.Length + outt.Length + pickresult2.Length Else imark = TempOBJ + outt.Length
+20:                                             If matchPlace = 1 Then imark = TempOBJ + pickresult.Length + outt.Length + pickresult2.Length Else imark = TempOBJ + outt.Length
 
                                             End If
                                         End While
                                     Next
                                 End If
 
-                                newfilenm = ADHIC + "HIGHLIGHTEDRESUME" + System.IO.Path.DirectorySeparatorChar + newfilenm + ".html"
+                                newfilenm = programPath + "HIGHLIGHTEDRESUME" + System.IO.Path.DirectorySeparatorChar + newfilenm + ".html"
 
                                 If System.IO.File.Exists(newfilenm) Then
                                     System.IO.File.Delete(newfilenm)
@@ -342,10 +342,10 @@ Partial Public Class searchdataread_sort
 
                         End If
 
-                        If Mode = "HTML" Or Mode = "HTM" Or Mode = "TXT" Then
-                            If string_S_UM <> "" Then
+                        If FileType = "HTML" Or FileType = "HTM" Or FileType = "TXT" Then
+                            If keywordList <> "" Then
 
-                                SPLITKEYWORDS = string_S_UM.Split(",")
+                                SPLITKEYWORDS = keywordList.Split(",")
                                 SPLITKEYWORDS = TEMPSORTER(SPLITKEYWORDS)
 
                                 ' In this branch the names are swapped: pickresult2 is the opening
@@ -354,8 +354,8 @@ Partial Public Class searchdataread_sort
                                 pickresult = "</font></i></b></a>"
 
 
-                                For cm4 = 0 To SPLITKEYWORDS.Length - 1
-                                    searhstring = SPLITKEYWORDS(cm4).ToString.ToUpper.Trim
+                                For keywordIndex = 0 To SPLITKEYWORDS.Length - 1
+                                    searhstring = SPLITKEYWORDS(keywordIndex).ToString.ToUpper.Trim
                                     imark = 1
 
                                     While True
@@ -371,18 +371,18 @@ Partial Public Class searchdataread_sort
                                             outt = bodytext2.Substring(TempOBJ - 1, searhstring.Length)
                                             tmpstr = bodytext2.Substring(0, TempOBJ - 1)
                                             tmpstr4 = bodytext2.Substring(TempOBJ - 1 + outt.Length, bodytext2.Length - TempOBJ - outt.Length + 1)
-                                            blnobj = 0
+                                            matchPlace = 0
 
                                             For Tempwcnt = 1 To TempOBJ - 1
 
                                                 If tmpstr.Substring(TempOBJ - 1 - Tempwcnt, 1) = ">" Or tmpstr.Substring(TempOBJ - 1 - Tempwcnt, 1) = "<" Then
 
                                                     If tmpstr.Substring(TempOBJ - 1 - Tempwcnt, 1) = ">" Then
-                                                        blnobj = 1
+                                                        matchPlace = 1
                                                         Exit For
 
                                                     ElseIf tmpstr.Substring(TempOBJ - 1 - Tempwcnt, 1) = "<" Then
-                                                        blnobj = 2
+                                                        matchPlace = 2
                                                         Exit For
 
                                                     End If
@@ -391,10 +391,10 @@ Partial Public Class searchdataread_sort
                                             Next
 
                                             If tmpstr.Length = 0 Then
-                                                blnobj = 1
+                                                matchPlace = 1
                                             End If
-                                            If blnobj = 1 Then
-60:                                             blnobj = 0
+                                            If matchPlace = 1 Then
+60:                                             matchPlace = 0
 
                                                 For Tempwcnt = 0 To tmpstr4.Length - 1
 
@@ -403,20 +403,20 @@ Partial Public Class searchdataread_sort
 
                                                         If tmpstr4.Substring(Tempwcnt, 1) = ">" Then
 
-                                                            blnobj = 2
+                                                            matchPlace = 2
                                                             Exit For
 
                                                         ElseIf tmpstr4.Substring(Tempwcnt, 1) = "<" Then
-                                                            blnobj = 1
+                                                            matchPlace = 1
                                                             Exit For
 
                                                         End If
 
                                                     End If
                                                 Next
-                                                If tmpstr4.Length = 0 Then blnobj = 1
-                                                If System.Text.RegularExpressions.Regex.IsMatch(tmpstr, "\w\z") Or System.Text.RegularExpressions.Regex.IsMatch(tmpstr4, "^(\w|[^<>]*" & System.Text.RegularExpressions.Regex.Escape(pickresult) & ")") Then blnobj = 0
-                                                If blnobj = 1 Then
+                                                If tmpstr4.Length = 0 Then matchPlace = 1
+                                                If System.Text.RegularExpressions.Regex.IsMatch(tmpstr, "\w\z") Or System.Text.RegularExpressions.Regex.IsMatch(tmpstr4, "^(\w|[^<>]*" & System.Text.RegularExpressions.Regex.Escape(pickresult) & ")") Then matchPlace = 0
+                                                If matchPlace = 1 Then
 
 40:                                                 pickresult2 = pickresult2.Replace("http://en.wikipedia.org/wiki/", "http://en.wikipedia.org/wiki/" + searhstring)
                                                     bodytext2 = tmpstr & pickresult2 & searhstring & pickresult & tmpstr4
@@ -430,7 +430,7 @@ Partial Public Class searchdataread_sort
                                             End If
 
 
-50:                                         If blnobj = 1 Then imark = TempOBJ + pickresult2.Length + outt.Length + pickresult.Length Else imark = TempOBJ + outt.Length
+50:                                         If matchPlace = 1 Then imark = TempOBJ + pickresult2.Length + outt.Length + pickresult.Length Else imark = TempOBJ + outt.Length
 
                                         End If
                                     End While
@@ -438,8 +438,8 @@ Partial Public Class searchdataread_sort
                             End If
                             ' Text resumes now carry <br> and link markup, so they are saved as
                             ' .HTML. Other extensions are kept in upper case, e.g. ".HTM".
-                            If Mode = "TXT" Then Mode = "HTML"
-                            newfilenm = ADHIC + "HIGHLIGHTEDRESUME" + System.IO.Path.DirectorySeparatorChar + newfilenm + "." + Mode
+                            If FileType = "TXT" Then FileType = "HTML"
+                            newfilenm = programPath + "HIGHLIGHTEDRESUME" + System.IO.Path.DirectorySeparatorChar + newfilenm + "." + FileType
 
                             If System.IO.File.Exists(newfilenm) Then
                                 System.IO.File.Delete(newfilenm)
@@ -478,11 +478,11 @@ Partial Public Class searchdataread_sort
 
     Function GetClipboardText() As String
 
-        Dim oraw_Data As IDataObject
-        oraw_Data = Clipboard.GetDataObject
+        Dim clipboardData As IDataObject
+        clipboardData = Clipboard.GetDataObject
 
         'Try to convert clipboard data intointelligent data
-        With oraw_Data
+        With clipboardData
 
             If .GetDataPresent(DataFormats.Rtf) Then
                 ' Every branch asks for the HTML format, whatever format was found. If that format

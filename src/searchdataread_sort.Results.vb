@@ -580,7 +580,7 @@ Partial Public Class searchdataread_sort
         Dim I As Integer
         ' viewflag is kept so that saving a comment can reapply the same filter.
         viewflag = "RAWSCORE > =80"
-        Dim newview As New x
+        Dim newview As New SharedData
 
         Dim dw As DataView = DataGrid2.DataSource
 
@@ -607,7 +607,7 @@ Partial Public Class searchdataread_sort
     Private Sub btnGood_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGood.Click
         Dim I As Integer
         viewflag = "RAWSCORE > =60 AND RAWSCORE < 80"
-        Dim newview As New x
+        Dim newview As New SharedData
 
         Dim dw As DataView = DataGrid2.DataSource
         newview.setview(dw)
@@ -624,7 +624,7 @@ Partial Public Class searchdataread_sort
     Private Sub btnAverage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAverage.Click
         Dim I As Integer
         viewflag = "RAWSCORE > =40 AND RAWSCORE < 60"
-        Dim newview As New x
+        Dim newview As New SharedData
 
         Dim dw As DataView = DataGrid2.DataSource
 
@@ -645,7 +645,7 @@ Partial Public Class searchdataread_sort
     Private Sub btnPoor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPoor.Click
         Dim I As Integer
         viewflag = "RAWSCORE  < 40"
-        Dim newview As New x
+        Dim newview As New SharedData
 
         Dim dw As DataView = DataGrid2.DataSource
         newview.setview(dw)
@@ -667,7 +667,7 @@ Partial Public Class searchdataread_sort
         Dim I As Integer
         viewflag = "RAWSCORE >=0"
 
-        Dim newview As New x
+        Dim newview As New SharedData
 
         Dim dw As DataView = DataGrid2.DataSource
         newview.setview(dw)

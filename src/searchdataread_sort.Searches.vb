@@ -163,7 +163,7 @@ Partial Public Class searchdataread_sort
 
                     TableStyle.GridColumnStyles.Add(dbct)
                 ElseIf numColumns = 1 Then
-                    Dim mkk As String = "   Hospitality / Tourism / Airline / Travel"
+                    Dim widestFunctionName As String = "   Hospitality / Tourism / Airline / Travel"
                     thisColumn = dt.Columns(numColumns)
 
                     dbctt.TextBox.Enabled = True
@@ -173,7 +173,7 @@ Partial Public Class searchdataread_sort
                     nWidth = graphics.MeasureString(dbctt.HeaderText, dataGrid.Font).Width
                     ' Column 1 width is always the measured width of this sample text, whatever
                     ' the rows hold.
-                    PixWidth = graphics.MeasureString(mkk, dataGrid.Font).Width
+                    PixWidth = graphics.MeasureString(widestFunctionName, dataGrid.Font).Width
 
                     dbctt.Width = PixWidth
                     TableStyle.GridColumnStyles.Add(dbctt)

@@ -37,13 +37,13 @@ Public Class ExcelTests
         form.ListBox2.DataSource = New ArrayList From {"SQL", "PERL", "JAVA"}
         Run(form, "btnExportListToExcel_Click", chosenPath:=file)
         form.ListBox2.DataSource = New ArrayList From {"ORACLE", "SQL"}
-        Run(form, "Button5btnImportListToExcel_Click", DialogResult.Yes, chosenPath:=file)
+        Run(form, "btnImportListToExcel_Click", DialogResult.Yes, chosenPath:=file)
         Assert.Equal({"ORACLE", "JAVA", "PERL", "SQL"}, form.ListBox2.Items.Cast(Of Object).Select(Function(k) k.ToString).ToArray)
-        Run(form, "Button5btnImportListToExcel_Click", DialogResult.No, chosenPath:=file)
+        Run(form, "btnImportListToExcel_Click", DialogResult.No, chosenPath:=file)
         Assert.Equal({"JAVA", "PERL", "SQL"}, form.ListBox2.Items.Cast(Of Object).Select(Function(k) k.ToString).ToArray)
         Dim emptied As New RESUMERATER.GENERATE_EXCEL_KEYWORDS_EXPORT
         emptied.GENERATE_EXCEL(New ArrayList, "DATABASE", file)
-        Run(form, "Button5btnImportListToExcel_Click", DialogResult.No, chosenPath:=file)
+        Run(form, "btnImportListToExcel_Click", DialogResult.No, chosenPath:=file)
         Assert.Contains("EXCEL FILE/WORKSHEET NOT VALID", Messages.Last)
         form.Close()
     End Sub
