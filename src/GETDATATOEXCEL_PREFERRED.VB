@@ -63,8 +63,7 @@ Public Class GETDATATOEXCEL_PREFERRED
         Console.WriteLine("Generating Auto Report")
         osheet = oexcel.Worksheets(1)  'creates first excel sheet
         osheet.Name = "Excel Charts"
-        Dim PREFERENCE As New ArrayList
-        PREFERENCE = loadPreference()
+        Dim PREFERENCE As ArrayList = loadPreference()
         Dim Alphabet As Integer
         Dim COL As New ArrayList
 
@@ -214,8 +213,7 @@ Public Class GETDATATOEXCEL_PREFERRED
     End Sub
     Private Function loadPreference() As ArrayList
         '***************************************load preferences for excel generation from the database***
-        Dim DS As New DataSet
-        DS = objdbfunctions.SELECT_EXCEL_PREFERENCE()
+        Dim DS As DataSet = objdbfunctions.SELECT_EXCEL_PREFERENCE()
         Dim PREFERENCE As New ArrayList
 
         For i As Integer = 0 To DS.Tables(0).Rows.Count - 1 Step 1

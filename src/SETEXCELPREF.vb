@@ -22,8 +22,7 @@ Public Class SETEXCELPREF
     ''' values.
     ''' </summary>
     Private Sub loadPreference()
-        Dim ds As New DataSet
-        ds = objdbfunctions.SELECT_EXCEL_PREFERENCE
+        Dim ds As DataSet = objdbfunctions.SELECT_EXCEL_PREFERENCE
         Dim listarry As New ArrayList
         Dim i As Integer
         For i = 0 To ds.Tables(0).Rows.Count - 1

@@ -87,8 +87,7 @@ Public Class compact_database
 
         If DECIDEINT = 0 Then
 
-            Dim DS As New DataSet
-            DS = objdbfunctions.SEARCHDATA_SELECT_ALL()
+            Dim DS As DataSet = objdbfunctions.SEARCHDATA_SELECT_ALL()
 
             Dim workCol As DataColumn
             workCol = New DataColumn
@@ -165,7 +164,6 @@ Public Class compact_database
         dataGridTableStyle = New DataGridTableStyle
 
         Try
-            dataTable = New DataTable
             ' DataSource must be a DataTable. The callers in this form always bind DS.Tables(0).
             dataTable = dataGrid.DataSource
 
@@ -297,7 +295,6 @@ Public Class compact_database
         dataGridTableStyle = New DataGridTableStyle
 
         Try
-            dataTable = New DataTable
             dataTable = dataGrid.DataSource
 
             If -1 = nRowsToScan Then
@@ -317,7 +314,6 @@ Public Class compact_database
             For colNdx = 0 To dataTable.Columns.Count - 1
 
 
-                dataColumn = New DataColumn
 
                 dataColumn = dataTable.Columns(colNdx)
                 dataGridTextColumn = New DataGridTextBoxColumn
@@ -409,8 +405,7 @@ Public Class compact_database
 
         Dim dtduration As String = "NO"
 
-        Dim DS As New DataSet
-        DS = objdbfunctions.SEARCHDATA_SELECT_PARAMETER_LESSTHANDATE(searchtodate)
+        Dim DS As DataSet = objdbfunctions.SEARCHDATA_SELECT_PARAMETER_LESSTHANDATE(searchtodate)
         DATASETCOUNTER = DS.Tables(0).Rows.Count()
 
 
@@ -523,9 +518,8 @@ Public Class compact_database
             End If
         End If
 
-        Dim DS As New DataSet
 
-        DS = objdbfunctions.SEARCHDATA_SELECT_PARAMETER(days, functiontype, dtduration, searchname)
+        Dim DS As DataSet = objdbfunctions.SEARCHDATA_SELECT_PARAMETER(days, functiontype, dtduration, searchname)
 
         DATASETCOUNTER = DS.Tables(0).Rows.Count()
 
@@ -656,8 +650,7 @@ Public Class compact_database
 
         If RDBSAVED.Checked = True Then
 
-            Dim DS As New DataSet
-            DS = objdbfunctions.SELECT_SEARCHNAMES_DISTINCT()
+            Dim DS As DataSet = objdbfunctions.SELECT_SEARCHNAMES_DISTINCT()
             Dim al_names_list As New ArrayList()
             ' The empty first entry lets the user pick no name, which btnConsultant_Click sends as
             ' "".

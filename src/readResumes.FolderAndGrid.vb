@@ -21,8 +21,7 @@ Partial Public Class readResumes
                 ' the total weight all come from it.
                 FID = lstNONIT.Items(lstNONIT.SelectedIndex).ITEMDATA
                 DSFUNCKEYWORD = objdbfunctions.GETALLKEYWORDS_WITHWEIGHTS(FID)
-                Dim dsfunctkeywt As DataSet = New DataSet
-                dsfunctkeywt = objdbfunctions.GETKEYWORDWEIGHTFORFUNCTION(FID)
+                Dim dsfunctkeywt As DataSet = objdbfunctions.GETKEYWORDWEIGHTFORFUNCTION(FID)
                 ' The total keyword weight for the function is read from the first column of the
                 ' first row, so this query must return at least one row.
                 TOTALFIDWT = dsfunctkeywt.Tables(0).Rows(0).Item(0)
@@ -37,8 +36,7 @@ Partial Public Class readResumes
             If strfunction <> "" Then
                 FID = lstIT.Items(lstIT.SelectedIndex).ITEMDATA
                 DSFUNCKEYWORD = objdbfunctions.GETALLKEYWORDS_WITHWEIGHTS(FID)
-                Dim dsfunctkeywt As DataSet = New DataSet
-                dsfunctkeywt = objdbfunctions.GETKEYWORDWEIGHTFORFUNCTION(FID)
+                Dim dsfunctkeywt As DataSet = objdbfunctions.GETKEYWORDWEIGHTFORFUNCTION(FID)
                 TOTALFIDWT = dsfunctkeywt.Tables(0).Rows(0).Item(0)
                 dsit = objdbfunctions.GETALLKEYWORDS_WITHWEIGHTS(FID)
             Else
@@ -197,7 +195,7 @@ lab:
                     Dim count As Integer
                     Dim fileExt As String
                     count = arrfilearr.Length - 1
-                    fileExt = arrfilearr(count).ToUpper().ToString().Trim()
+                    fileExt = arrfilearr(count).ToUpper().Trim()
 
                     'code for word files display
                     If fileExt = "DOC" Then
@@ -329,9 +327,8 @@ LABEL1:
     'CREATION DATE : 03-FEB-2006
     'PURPOSE :SAVE SEARCH METHOD .
     Private Sub BTNUPDATESEARCH_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTNUPDATESEARCH.Click
-        Dim dssearchname As DataSet = New DataSet
         ' The query for SEARCHID must return a row, because row 0 is read without a check.
-        dssearchname = objdbfunctions.SEARCHDATA_SELECT_SPECIFIC_searchname(SEARCHID)
+        Dim dssearchname As DataSet = objdbfunctions.SEARCHDATA_SELECT_SPECIFIC_searchname(SEARCHID)
         If IsDBNull(dssearchname.Tables(0).Rows(0).Item("SEARCHNAME")) OrElse CType(dssearchname.Tables(0).Rows(0).Item("SEARCHNAME"), String) = "" Then
             ' SEARCHFLAG 1 means the search has no name yet (none or an empty one) and the user
             ' must type one. SEARCHFLAG 0 means the stored name is shown read-only.

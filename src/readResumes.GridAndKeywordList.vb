@@ -349,7 +349,7 @@ Partial Public Class readResumes
 
         ' Keywords are stored upper-case and trimmed, and the duplicate check compares the same
         ' way.
-        searchstring = TXTKEYWORDMONSTER.Text.ToUpper.ToString.Trim
+        searchstring = TXTKEYWORDMONSTER.Text.ToUpper.Trim
 
         For i = 0 To ListBox2.Items.Count - 1
             If searchstring.ToString.ToUpper.Trim = ListBox2.Items.Item(i).ToString.ToUpper.Trim Then
@@ -375,7 +375,6 @@ Partial Public Class readResumes
         'SORT THE ARRAYLIST. SORTER IS A METHOD OF THIS CLASS
 
         Dim newtemparraylist As ArrayList
-        newtemparraylist = New ArrayList
 
         newtemparraylist = SORTER(tempar)
         ' Once DataSource is set, ListBox items cannot be added one by one, so the whole list is
@@ -477,9 +476,8 @@ repeatthissortingrituals:
         If dialogexcel.FileName <> "" Then
             excelpath = dialogexcel.FileName
 
-            Dim mydatatset As New DataSet
 
-            mydatatset = Importexceldataset(excelpath)
+            Dim mydatatset As DataSet = Importexceldataset(excelpath)
 
             If mydatatset.Tables.Count = 0 Then
                 MessageBox.Show("EXCEL FILE/WORKSHEET NOT VALID", "EXCEL FILE", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -525,7 +523,7 @@ repeatthissortingrituals:
                     Dim K As Integer
 
                     For K = 0 To ListBox2.Items.Count - 1
-                        If CStr(ListBox2.Items.Item(K)).ToString.ToUpper.Trim = myarr.Item(i).ToString.Trim.ToUpper Then
+                        If CStr(ListBox2.Items.Item(K)).ToUpper.Trim = myarr.Item(i).ToString.Trim.ToUpper Then
 
                             flag = 1
                             Exit For

@@ -52,7 +52,7 @@ Partial Public Class readResumes
                         strArr = FILEPATH1.Split(".")
 
                         L = strArr.Length - 1
-                        FileType = strArr(L).ToUpper.ToString.Trim
+                        FileType = strArr(L).ToUpper.Trim
 
                         ' Only a file whose attributes are exactly Hidden plus Archive is skipped.
                         ' A hidden file with any other flag set is read.
@@ -90,8 +90,7 @@ Partial Public Class readResumes
                                 ' differs.
                                 If FID <= 100 Then
                                     category = "NONIT"
-                                    Dim dsnonitkeyword As DataSet = New DataSet
-                                    dsnonitkeyword = objdbfunctions.GETALLKEYWORDS_WITHWEIGHTS(FID)
+                                    Dim dsnonitkeyword As DataSet = objdbfunctions.GETALLKEYWORDS_WITHWEIGHTS(FID)
                                     For I = 0 To dsnonitkeyword.Tables(0).Rows.Count - 1
                                         phrstr = phrstr + "," & dsnonitkeyword.Tables(0).Rows(I).Item("KEYWORDNM")
                                     Next
@@ -103,8 +102,7 @@ Partial Public Class readResumes
                                     str = phrstr
                                 Else
                                     category = "IT"
-                                    Dim dsitkeyword As DataSet = New DataSet
-                                    dsitkeyword = objdbfunctions.GETALLKEYWORDS_WITHWEIGHTS(FID)
+                                    Dim dsitkeyword As DataSet = objdbfunctions.GETALLKEYWORDS_WITHWEIGHTS(FID)
                                     For I = 0 To dsitkeyword.Tables(0).Rows.Count - 1
                                         str1 = str1 + "," & dsitkeyword.Tables(0).Rows(I).Item("KEYWORDNM")
                                     Next
@@ -120,10 +118,9 @@ Partial Public Class readResumes
                                 If CUSTOMISE = True Then
                                     str = Nothing
                                     If ListBox2.Items.Count <> 0 Then
-                                        Dim arr As ArrayList = New ArrayList
                                         ' The list box's DataSource must be an ArrayList or the
                                         ' assignment fails.
-                                        arr = ListBox2.DataSource
+                                        Dim arr As ArrayList = ListBox2.DataSource
                                         For drc = 0 To arr.Count - 1
                                             str = str + "," + arr(drc).ToString.Trim
                                         Next
@@ -549,10 +546,9 @@ happyending:
                 Dim DV As DataView
                 DV = CType(DataGrid1.DataSource, DataView)
                 DS = New DataSet
-                Dim DT4 As DataTable = New DataTable
                 ' The underlying table is copied, not the view, so every row is saved whatever the
                 ' grid's filter or sort.
-                DT4 = DV.Table
+                Dim DT4 As DataTable = DV.Table
                 DS.Tables.Add(DT4.Copy)
                 Dim DT As DateTime = Now
                 Dim DATE2 As String = DT.ToString
@@ -580,8 +576,7 @@ happyending:
             Dim DV As DataView
             DV = CType(DataGrid1.DataSource, DataView)
             DS = New DataSet
-            Dim DT4 As DataTable = New DataTable
-            DT4 = DV.Table
+            Dim DT4 As DataTable = DV.Table
             DS.Tables.Add(DT4.Copy)
             Dim DT As DateTime = Now
             Dim DATE2 As String = DT.ToString
@@ -619,8 +614,7 @@ happyending:
             Dim FVIEW As DataView
             Dim DV As DataView = CType(Me.DataGrid1.DataSource, DataView)
             DS = New DataSet
-            Dim DT5 As DataTable = New DataTable
-            DT5 = DV.Table
+            Dim DT5 As DataTable = DV.Table
             ' Rows are found by the SNO in grid column 1 rather than by position, because the grid
             ' order comes from the view's sort and filter.
             DS.Tables.Add(DT5.Copy)

@@ -466,7 +466,7 @@ Partial Public Class readResumes
             file = strpath(i).Split(".")
             Dim index As Integer = file.Length - 1
             Dim ext As String
-            ext = file(index).ToUpper.ToString.Trim
+            ext = file(index).ToUpper.Trim
             If ext = "DOC" Or ext = "TXT" Or ext = "HTML" Or ext = "HTM" Or ext = "RTF" Then
                 If (arrjunk(0) <> Nothing) Then
                     ReDim Preserve arrjunk(arrjunk.Length)
@@ -486,8 +486,7 @@ Partial Public Class readResumes
             If (strtext <> "") Then
                 FID = lstNONIT.Items(lstNONIT.SelectedIndex).ITEMDATA
                 DSFUNCKEYWORD = objdbfunctions.GETALLKEYWORDS_WITHWEIGHTS(FID)
-                Dim DSTOTALFIDWT As New DataSet
-                DSTOTALFIDWT = objdbfunctions.GETKEYWORDWEIGHTFORFUNCTION(FID)
+                Dim DSTOTALFIDWT As DataSet = objdbfunctions.GETKEYWORDWEIGHTFORFUNCTION(FID)
                 ' Takes the first cell of the first row as the function's total weight. At least
                 ' one row must come back.
                 TOTALFIDWT = DSTOTALFIDWT.Tables(0).Rows(0).Item(0)
@@ -502,8 +501,7 @@ Partial Public Class readResumes
             If (strtext <> "") Then
                 FID = lstIT.Items(lstIT.SelectedIndex).ITEMDATA
                 DSFUNCKEYWORD = objdbfunctions.GETALLKEYWORDS_WITHWEIGHTS(FID)
-                Dim DSTOTALFIDWT As New DataSet
-                DSTOTALFIDWT = objdbfunctions.GETKEYWORDWEIGHTFORFUNCTION(FID)
+                Dim DSTOTALFIDWT As DataSet = objdbfunctions.GETKEYWORDWEIGHTFORFUNCTION(FID)
                 TOTALFIDWT = DSTOTALFIDWT.Tables(0).Rows(0).Item(0)
                 dsit = objdbfunctions.GETALLKEYWORDS_WITHWEIGHTS(FID)
             Else
@@ -540,8 +538,7 @@ Partial Public Class readResumes
         ListBox1.DataSource = Nothing
         ListBox2.DataSource = Nothing
         Dim arrreskeywd As New ArrayList
-        Dim dsresumekeywords As New DataSet
-        dsresumekeywords = objdbfunctions.GETALLKEYWORDS_WITHWEIGHTS(FID)
+        Dim dsresumekeywords As DataSet = objdbfunctions.GETALLKEYWORDS_WITHWEIGHTS(FID)
         For j = 0 To dsresumekeywords.Tables(0).Rows.Count - 1
             arrreskeywd.Add(CStr(dsresumekeywords.Tables(0).Rows(j).Item("KEYWORDNM")))
         Next
@@ -552,8 +549,7 @@ Partial Public Class readResumes
     Private Sub GETARRKEYWORDS_INFO()
         lstmasterlist.DataSource = Nothing
         Dim arrreskeywd As New ArrayList
-        Dim dsresumekeywords As New DataSet
-        dsresumekeywords = objdbfunctions.GETALLKEYWORDS_WITHWEIGHTS(FID)
+        Dim dsresumekeywords As DataSet = objdbfunctions.GETALLKEYWORDS_WITHWEIGHTS(FID)
         For j = 0 To dsresumekeywords.Tables(0).Rows.Count - 1
             arrreskeywd.Add(CStr(dsresumekeywords.Tables(0).Rows(j).Item("KEYWORDNM")))
         Next
@@ -593,7 +589,7 @@ Partial Public Class readResumes
             file = strpath(i).Split(".")
             Dim index As Integer = file.Length - 1
             Dim ext As String
-            ext = file(index).ToUpper.ToString.Trim
+            ext = file(index).ToUpper.Trim
             If ext = "DOC" Or ext = "TXT" Or ext = "HTML" Or ext = "HTM" Or ext = "RTF" Then
                 If (arrjunk(0) <> Nothing) Then
                     ReDim Preserve arrjunk(arrjunk.Length)

@@ -5,8 +5,7 @@ Partial Public Class readResumes
     Inherits System.Windows.Forms.Form
 
     Private Sub btnReIndex_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReIndex.Click
-        Dim ARRLISTKEYWORDS As New ArrayList
-        ARRLISTKEYWORDS = ListBox2.DataSource
+        Dim ARRLISTKEYWORDS As ArrayList = ListBox2.DataSource
         If ARRLISTKEYWORDS Is Nothing = False Then
 
             grpresumedtail.Text = "List of rated resumes( The resumes selected by you have been rated as follows as per " + Chr(34) + "CUSTOMIZED KEYWORD LIST" + Chr(34) + ")"
@@ -392,8 +391,7 @@ Partial Public Class readResumes
 
                 Dim ctr, SNO As Integer
                 dsModified = New DataSet
-                Dim dt As New DataTable
-                dt = dvSorted.Table
+                Dim dt As DataTable = dvSorted.Table
                 ' Edits a copy of the table, then rebinds it with the same sort and filter the
                 ' grid had before.
                 dsModified.Tables.Add(dt.Copy)

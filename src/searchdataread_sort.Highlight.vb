@@ -82,7 +82,7 @@ Partial Public Class searchdataread_sort
                         ' output.
                         Splitup = filename.Split(".")
                         index = Splitup.Length - 1
-                        FileType = Splitup(index).ToUpper.ToString.Trim
+                        FileType = Splitup(index).ToUpper.Trim
                         ' Only a file whose attributes are exactly Hidden plus Archive is skipped:
                         ' no copy is written. Hidden alone, or Hidden with ReadOnly, still passes.
                         If Not System.IO.File.GetAttributes(filename) = (System.IO.FileAttributes.Hidden Or System.IO.FileAttributes.Archive) Then
@@ -121,7 +121,6 @@ Partial Public Class searchdataread_sort
                                 ' decides whether category is NONIT (100 or less) or IT.
                                 If FIDHIGH <= 100 Then
                                     category = "NONIT"
-                                    dsNonItKeywords = New DataSet
 
                                     dsNonItKeywords = objdbfunctions.GETALLKEYWORDS_WITHWEIGHTS(FIDHIGH)
                                     For rowcounter = 0 To dsNonItKeywords.Tables(0).Rows.Count - 1
@@ -138,7 +137,6 @@ Partial Public Class searchdataread_sort
                                     keywordList = exprkeywordsbyweightage
                                 Else
                                     category = "IT"
-                                    dsItKeywords = New DataSet
                                     dsItKeywords = objdbfunctions.GETALLKEYWORDS_WITHWEIGHTS(FIDHIGH)
                                     For rowcounter = 0 To dsItKeywords.Tables(0).Rows.Count - 1
 

@@ -180,7 +180,7 @@ Partial Public Class searchdataread_sort
                 Dim newWord As String
 
                 'Set the current word to the newly found item
-                newWord = CStr(cbo.Items(Index).ToString)
+                newWord = cbo.Items(Index).ToString
                 cbo.SelectedIndex = Index
 
                 'select the portion of the string that 
@@ -340,9 +340,8 @@ Partial Public Class searchdataread_sort
 
             PDS = New DataSet
 
-            Dim PDT As New DataTable
 
-            PDT = DV.Table
+            Dim PDT As DataTable = DV.Table
             PDS.Tables.Add(PDT.Copy)
 
 

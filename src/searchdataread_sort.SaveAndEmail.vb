@@ -50,9 +50,8 @@ Partial Public Class searchdataread_sort
 
 
     Private Sub btnupdatesearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnupdatesearch.Click
-        Dim dssearchname As System.Data.DataSet = New DataSet
         ' Rows(0) requires the query to return a row for SEARCHID.
-        dssearchname = objdbfunctions.SEARCHDATA_SELECT_SPECIFIC_searchname(SEARCHID)
+        Dim dssearchname As System.Data.DataSet = objdbfunctions.SEARCHDATA_SELECT_SPECIFIC_searchname(SEARCHID)
         ' SEARCHFLAG 1 means the search has no name yet (none or an empty one), so saving checks
         ' the name is unused and passes True. With 0 the name is kept read-only and saving passes
         ' False.
@@ -103,8 +102,7 @@ Partial Public Class searchdataread_sort
                             SEARCHFLAG = 0
                             Dim view1 As DataView = CType(DataGrid2.DataSource, DataView) 'SOURCE CAST IS VIEW1
                             Dim ds_copy1 As New DataSet
-                            Dim dt_copy1 As New DataTable
-                            dt_copy1 = view1.Table     'dt IS THE SOURCE TABLE OF VIEW
+                            Dim dt_copy1 As DataTable = view1.Table     'dt IS THE SOURCE TABLE OF VIEW
                             ' A DataTable can belong to only one DataSet, so a copy is added
                             ' rather than the bound table itself.
                             ds_copy1.Tables.Add(dt_copy1.Copy) 'NEW TABLE IS ADDED AND CREATED AS A COPY OF SOURCE TABLE
@@ -136,8 +134,7 @@ Partial Public Class searchdataread_sort
                         SEARCHFLAG = 0
                         Dim view1 As DataView = CType(DataGrid2.DataSource, DataView) 'SOURCE CAST IS VIEW1
                         Dim ds_copy1 As New DataSet
-                        Dim dt_copy1 As New DataTable
-                        dt_copy1 = view1.Table     'dt IS THE SOURCE TABLE OF VIEW
+                        Dim dt_copy1 As DataTable = view1.Table     'dt IS THE SOURCE TABLE OF VIEW
                         ds_copy1.Tables.Add(dt_copy1.Copy) 'NEW TABLE IS ADDED AND CREATED AS A COPY OF SOURCE TABLE
 
                         Dim DATETIME As Date = Date.Now
@@ -264,8 +261,7 @@ Partial Public Class searchdataread_sort
 
                 Dim view1 As DataView = CType(DataGrid2.DataSource, DataView) 'SOURCE CAST IS VIEW1
                 Dim ds_copy1 As New DataSet
-                Dim dt_copy1 As New DataTable
-                dt_copy1 = view1.Table     'dt IS THE SOURCE TABLE OF VIEW
+                Dim dt_copy1 As DataTable = view1.Table     'dt IS THE SOURCE TABLE OF VIEW
                 ds_copy1.Tables.Add(dt_copy1.Copy) 'NEW TABLE IS ADDED AND CREATED AS A COPY OF SOURCE TABLE
 
 

@@ -48,8 +48,7 @@ Partial Public Class searchdataread_sort
         lstNonIT.Visible = False
         lstIT.Visible = False
 
-        Dim ds As New DataSet
-        ds = SQLFN.SEARCHDATA_SELECT_ALL()
+        Dim ds As DataSet = SQLFN.SEARCHDATA_SELECT_ALL()
 
         Dim DC As New DataColumn
 
@@ -98,8 +97,7 @@ Partial Public Class searchdataread_sort
             Dim thisColumn As DataColumn
             Dim thisRow As DataRow
 
-            Dim dt As New DataTable
-            dt = dataGrid.DataSource
+            Dim dt As DataTable = dataGrid.DataSource
 
             ' -1 scans every row. Any other count is capped at the row count, so 50 on a 20-row
             ' table scans 20.
@@ -407,9 +405,8 @@ Partial Public Class searchdataread_sort
                 SEARCHNAME = lstSearchname.Text.ToString().Trim()
             End If
         End If
-        Dim DS As New DataSet
 
-        DS = objdbfunctions.SEARCHDATA_SELECT_PARAMETER(MYMONTH, MYFID, MYMARK, SEARCHNAME)
+        Dim DS As DataSet = objdbfunctions.SEARCHDATA_SELECT_PARAMETER(MYMONTH, MYFID, MYMARK, SEARCHNAME)
 
         Dim DC As New DataColumn
         Dim DTCOLUMN As DataColumn
@@ -484,7 +481,7 @@ Partial Public Class searchdataread_sort
                     ' message.
                     NAMEARRAY = FILENAME.Split(".")
                     MYSIZE = NAMEARRAY.Length - 1
-                    extension = NAMEARRAY(MYSIZE).ToUpper().ToString().Trim()
+                    extension = NAMEARRAY(MYSIZE).ToUpper().Trim()
                     If extension = "DOC" Then
                         Try
                             ' DOC and RTF are handed to the shell, which opens them with the
