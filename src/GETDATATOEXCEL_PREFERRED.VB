@@ -69,7 +69,7 @@ Public Class GETDATATOEXCEL_PREFERRED
 
         Dim ALPHA As String
         If PREFERENCE.Count <> 0 Then
-            Alphabet = Convert.ToInt16(65)
+            Alphabet = 65
             Alphabet = Alphabet + 6
             For a As Integer = 0 To PREFERENCE.Count - 1 Step 1
                 ALPHA = Chr(Alphabet)

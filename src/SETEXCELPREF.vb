@@ -38,7 +38,7 @@ Public Class SETEXCELPREF
 
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         ' Any heading containing "=" is refused before the length and empty checks run.
-        If InStr(txtParameter.Text.ToString().Trim(), "=") <> 0 Then
+        If InStr(txtParameter.Text.Trim(), "=") <> 0 Then
             MessageBox.Show("Plese dont use ""="" sign in column heading", "Restricted Character", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End If
@@ -51,7 +51,7 @@ Public Class SETEXCELPREF
                     Dim s2 As String
                     ' Headings are stored upper-cased and trimmed, so "email " and "EMAIL" give
                     ' the same value.
-                    s2 = txtParameter.Text.ToString().ToUpper().Trim()
+                    s2 = txtParameter.Text.ToUpper().Trim()
                     ' Single quotes are doubled before the value is passed to the database call.
                     s2 = s2.Replace("'", "''")
                     Dim intStatus As Integer

@@ -457,9 +457,9 @@ Public Class compact_database
         ' instead stops the search and hides the results.
         If lstNonIT.Visible = True Then
 
-            If lstNonIT.Text.ToString.Trim <> "" Then
+            If lstNonIT.Text.Trim <> "" Then
 
-                If Not lstNonIT.Text.ToString.Trim = "[SELECT ONE]" Then
+                If Not lstNonIT.Text.Trim = "[SELECT ONE]" Then
                     functiontype = lstNonIT.Items(lstNonIT.SelectedIndex).ITEMDATA
                 Else
                     MessageBox.Show("Please select function")
@@ -473,8 +473,8 @@ Public Class compact_database
         End If
 
         If lstIT.Visible = True Then
-            If lstIT.Text.ToString.Trim <> "" Then
-                If Not lstIT.Text.ToString.Trim = "[SELECT ONE]" Then
+            If lstIT.Text.Trim <> "" Then
+                If Not lstIT.Text.Trim = "[SELECT ONE]" Then
                     functiontype = lstIT.Items(lstIT.SelectedIndex).ITEMDATA
 
                 Else
@@ -514,7 +514,7 @@ Public Class compact_database
         ' An empty name, the first entry of lstSearchname, leaves searchname as "".
         If RDBSAVED.Checked = True Then
             If Not lstSearchname.Text = "" Then
-                searchname = lstSearchname.Text.ToString.Trim
+                searchname = lstSearchname.Text.Trim
             End If
         End If
 

@@ -14,7 +14,7 @@ Partial Public Class readResumes
 
         If rdbnonit.Checked = True Then
             DECISION = "NONIT"
-            strfunction = lstNONIT.Text.ToString().Trim()
+            strfunction = lstNONIT.Text.Trim()
 
             If strfunction <> "" Then
                 ' ITEMDATA on the selected entry supplies the function id. The keyword lists and
@@ -32,7 +32,7 @@ Partial Public Class readResumes
             End If
         Else
             DECISION = "IT"
-            strfunction = lstIT.Text.ToString().Trim()
+            strfunction = lstIT.Text.Trim()
             If strfunction <> "" Then
                 FID = lstIT.Items(lstIT.SelectedIndex).ITEMDATA
                 DSFUNCKEYWORD = objdbfunctions.GETALLKEYWORDS_WITHWEIGHTS(FID)

@@ -525,7 +525,7 @@ happyending:
         Dim DATE1 As String
         ' The name is trimmed and upper-cased, so names differing only in case or outer spaces
         ' count as the same.
-        Dim SEARCHTITLE As String = Me.txtSearchName.Text.ToString.Trim.ToUpper
+        Dim SEARCHTITLE As String = Me.txtSearchName.Text.Trim.ToUpper
         If SEARCHTITLE = "" Then
             SEARCHFLAG = 0
             MessageBox.Show("PLEASE ENTER SEARCH NAME", "SEARCH NAME EMPTY", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -598,7 +598,7 @@ happyending:
 
     'COMMENTS
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        Dim TEXTCOM As String = Me.TextBox1.Text.ToString.Trim
+        Dim TEXTCOM As String = Me.TextBox1.Text.Trim
         ' Comments of 500 characters or more are rejected, so at most 499 are kept.
         If TEXTCOM.Length >= 500 Then
             MessageBox.Show("Comnet should not contain more than 500 characters", _

@@ -482,7 +482,7 @@ Partial Public Class readResumes
         Dim strtext As String
         If (rdbnonit.Checked) Then
             DECISION = "NONIT"
-            strtext = lstNONIT.Text.ToString.Trim
+            strtext = lstNONIT.Text.Trim
             If (strtext <> "") Then
                 FID = lstNONIT.Items(lstNONIT.SelectedIndex).ITEMDATA
                 DSFUNCKEYWORD = objdbfunctions.GETALLKEYWORDS_WITHWEIGHTS(FID)
@@ -497,7 +497,7 @@ Partial Public Class readResumes
             End If
         Else
             DECISION = "IT"
-            strtext = lstIT.Text.ToString.Trim
+            strtext = lstIT.Text.Trim
             If (strtext <> "") Then
                 FID = lstIT.Items(lstIT.SelectedIndex).ITEMDATA
                 DSFUNCKEYWORD = objdbfunctions.GETALLKEYWORDS_WITHWEIGHTS(FID)

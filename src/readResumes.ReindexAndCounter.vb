@@ -374,7 +374,7 @@ Partial Public Class readResumes
     End Function
 
     Private Sub btnEmailEditSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEmailEditSave.Click
-        Dim newEmailId As String = txtEmailEditText.Text.ToString.Trim
+        Dim newEmailId As String = txtEmailEditText.Text.Trim
         ' Accepts the input only when the whole of it is one address.
         If _
                Regex.IsMatch(newEmailId, "^\w+([-+.]\w+)*@\w+([-.]\w+)*\.\w+([-.]\w+)*$") _

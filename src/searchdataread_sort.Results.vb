@@ -324,7 +324,7 @@ Partial Public Class searchdataread_sort
 
         Dim matchno As Integer
 
-        str = TXTCOMMENT.Text.ToString().Trim()
+        str = TXTCOMMENT.Text.Trim()
         ' The limit applies after trimming, so at most 499 characters are kept; a 500-character
         ' comment is rejected. The panel stays open because the routine exits before hiding it.
         If (str.Length >= 500) Then

@@ -86,7 +86,7 @@ Partial Public Class searchdataread_sort
     Private Sub btnSaveSearchName_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveSearchName.Click
         ' The name is trimmed and upper-cased before the duplicate check, so " java devs" and
         ' "JAVA DEVS" count as the same name.
-        Dim SearchName As String = txtSearchName.Text.ToString.Trim.ToUpper
+        Dim SearchName As String = txtSearchName.Text.Trim.ToUpper
         If SearchName = "" Then
             MessageBox.Show("PLEASE ENTER SEARCH NAME", "SEARCH NAME EMPTY", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Else
@@ -251,7 +251,7 @@ Partial Public Class searchdataread_sort
     End Sub
 
     Private Sub btnEmailEditSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEmailEditSave.Click
-        Dim changedEmailId As String = txtEmailEditText.Text.ToString.Trim
+        Dim changedEmailId As String = txtEmailEditText.Text.Trim
         ' The pattern is anchored, so the text passes only when the whole of it is one address.
         If System.Text.RegularExpressions.Regex.IsMatch(changedEmailId, "^\w+([-+.]\w+)*@\w+([-.]\w+)*\.\w+([-.]\w+)*$") = True Then
             pnlEmailIdEdit.Visible = False

@@ -347,10 +347,10 @@ Partial Public Class searchdataread_sort
         Dim I As Integer
         Dim MYMARK As String = "NO"
         If lstNonIT.Visible = True Then
-            If lstNonIT.Text.ToString.Trim() <> "" Then
-                If lstNonIT.Text.ToString.Trim() <> "[SELECT ONE]" Then
+            If lstNonIT.Text.Trim() <> "" Then
+                If lstNonIT.Text.Trim() <> "[SELECT ONE]" Then
                     MYFID = lstNonIT.Items(lstNonIT.SelectedIndex).ITEMDATA
-                    FUNCTIONNM = lstNonIT.Text.ToString.Trim()
+                    FUNCTIONNM = lstNonIT.Text.Trim()
 
                 Else
                     MessageBox.Show("Please select function")
@@ -363,10 +363,10 @@ Partial Public Class searchdataread_sort
         ' If both lists are visible, the IT choice is read last and overrides the non-IT one.
         ' Empty text leaves MYFID at 0.
         If lstIT.Visible = True Then
-            If lstIT.Text.ToString.Trim() <> "" Then
-                If lstIT.Text.ToString.Trim() <> "[SELECT ONE]" Then
+            If lstIT.Text.Trim() <> "" Then
+                If lstIT.Text.Trim() <> "[SELECT ONE]" Then
                     MYFID = lstIT.Items(lstIT.SelectedIndex).ITEMDATA
-                    FUNCTIONNM = lstIT.Text.ToString.Trim()
+                    FUNCTIONNM = lstIT.Text.Trim()
                 Else
                     MessageBox.Show("Please select skill")
                     GRPSerachdetails.Visible = False
@@ -402,7 +402,7 @@ Partial Public Class searchdataread_sort
         ' The search name filters only saved searches. Otherwise an empty name is sent.
         If RDBSAVED.Checked = True Then
             If Not lstSearchname.Text = "" Then
-                SEARCHNAME = lstSearchname.Text.ToString().Trim()
+                SEARCHNAME = lstSearchname.Text.Trim()
             End If
         End If
 
