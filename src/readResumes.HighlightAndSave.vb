@@ -230,7 +230,7 @@ Partial Public Class readResumes
                                             If BeforeString.Length = 0 Then matchPlace = 1
 
                                             If matchPlace = 1 Then
-30:                                             matchPlace = 0
+                                                matchPlace = 0
                                                 ' Scans forward for the nearest bracket. A "<" found
                                                 ' first confirms text content (1), and a ">" found
                                                 ' first means the match is inside a tag (2). A
@@ -257,7 +257,7 @@ Partial Public Class readResumes
                                                 If Regex.IsMatch(BeforeString, "\w\z") Or Regex.IsMatch(AftString, "^(\w|[^<>]*" & Regex.Escape(afterstring) & ")") Then matchPlace = 0
 
                                                 If matchPlace = 1 Then
-10:                                                 linkStart = linkStart.Replace("http://en.wikipedia.org/wiki/", "http://en.wikipedia.org/wiki/" & Fstring)
+                                                    linkStart = linkStart.Replace("http://en.wikipedia.org/wiki/", "http://en.wikipedia.org/wiki/" & Fstring)
                                                     ' The matched text is replaced by the upper-cased
                                                     ' keyword, so the résumé's own casing is lost inside
                                                     ' each link.
@@ -270,7 +270,7 @@ Partial Public Class readResumes
                                             End If
                                             ' The search goes on past the link, or past the
                                             ' match where none was made.
-20:                                         If matchPlace = 1 Then searchStart = matchStart + linkStart.Length + B_String.Length + afterstring.Length Else searchStart = matchStart + B_String.Length
+                                            If matchPlace = 1 Then searchStart = matchStart + linkStart.Length + B_String.Length + afterstring.Length Else searchStart = matchStart + B_String.Length
                                         Loop
 
                                     Next
@@ -336,7 +336,7 @@ Partial Public Class readResumes
                                         If BeforeString.Length = 0 Then matchPlace = 1
 
                                         If matchPlace = 1 Then
-60:                                         matchPlace = 0
+                                            matchPlace = 0
                                             For M = 0 To AftString.Length - 1
                                                 If AftString.Substring(M, 1) = ">" Or AftString.Substring(M, 1) = "<" Then
                                                     If AftString.Substring(M, 1) = ">" Then
@@ -351,12 +351,12 @@ Partial Public Class readResumes
                                             If AftString.Length = 0 Then matchPlace = 1
                                             If Regex.IsMatch(BeforeString, "\w\z") Or Regex.IsMatch(AftString, "^(\w|[^<>]*" & Regex.Escape(afterstring) & ")") Then matchPlace = 0
                                             If matchPlace = 1 Then
-40:                                             linkStart = linkStart.Replace("http://en.wikipedia.org/wiki/", "http://en.wikipedia.org/wiki/" & Fstring)
+                                                linkStart = linkStart.Replace("http://en.wikipedia.org/wiki/", "http://en.wikipedia.org/wiki/" & Fstring)
                                                 PHRTORET = BeforeString & linkStart & Fstring & afterstring & AftString
                                                 linkStart = "<a href=" & Chr(34) & "http://en.wikipedia.org/wiki/" & Chr(34) & "target =_blank><b><i><font color=red>"
                                             End If
                                         End If
-50:                                     If matchPlace = 1 Then UD = L + linkStart.Length + B_String.Length + afterstring.Length Else UD = L + B_String.Length
+                                        If matchPlace = 1 Then UD = L + linkStart.Length + B_String.Length + afterstring.Length Else UD = L + B_String.Length
                                     Loop
                                 Next
                             End If
@@ -388,7 +388,7 @@ Partial Public Class readResumes
                 MessageBox.Show("PLEASE SELECT ONE RESUME", "RESUME NOT SELECTED", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End If
 happyending:
-100:        If MSGTEXT <> "" Then
+            If MSGTEXT <> "" Then
                 MessageBox.Show(MSGTEXT)
             End If
             Me.btnHighlightd.Enabled = True

@@ -261,7 +261,7 @@ Partial Public Class searchdataread_sort
                                                     matchPlace = 1
                                                 End If
                                                 If matchPlace = 1 Then
-30:                                                 matchPlace = 0
+                                                    matchPlace = 0
 
                                                     For Tempwcnt = 0 To tmpstr4.Length - 1
 
@@ -295,7 +295,7 @@ Partial Public Class searchdataread_sort
                                                     If System.Text.RegularExpressions.Regex.IsMatch(tmpstr, "\w\z") Or System.Text.RegularExpressions.Regex.IsMatch(tmpstr4, "^(\w|[^<>]*" & System.Text.RegularExpressions.Regex.Escape(pickresult2) & ")") Then matchPlace = 0
                                                     If matchPlace = 1 Then
 
-10:                                                     pickresult = pickresult.Replace("http://en.wikipedia.org/wiki/", "http://en.wikipedia.org/wiki/" + searhstring)
+                                                        pickresult = pickresult.Replace("http://en.wikipedia.org/wiki/", "http://en.wikipedia.org/wiki/" + searhstring)
                                                         temptxt = tmpstr & pickresult & searhstring & pickresult2 & tmpstr4
 
                                                         ' Puts the empty article name back. The Replace
@@ -310,7 +310,7 @@ Partial Public Class searchdataread_sort
 
                                                 ' The search goes on past the link, or past the
                                                 ' match where none was made.
-20:                                             If matchPlace = 1 Then imark = TempOBJ + pickresult.Length + outt.Length + pickresult2.Length Else imark = TempOBJ + outt.Length
+                                                If matchPlace = 1 Then imark = TempOBJ + pickresult.Length + outt.Length + pickresult2.Length Else imark = TempOBJ + outt.Length
 
                                             End If
                                         End While
@@ -392,7 +392,7 @@ Partial Public Class searchdataread_sort
                                                 matchPlace = 1
                                             End If
                                             If matchPlace = 1 Then
-60:                                             matchPlace = 0
+                                                matchPlace = 0
 
                                                 For Tempwcnt = 0 To tmpstr4.Length - 1
 
@@ -416,7 +416,7 @@ Partial Public Class searchdataread_sort
                                                 If System.Text.RegularExpressions.Regex.IsMatch(tmpstr, "\w\z") Or System.Text.RegularExpressions.Regex.IsMatch(tmpstr4, "^(\w|[^<>]*" & System.Text.RegularExpressions.Regex.Escape(pickresult) & ")") Then matchPlace = 0
                                                 If matchPlace = 1 Then
 
-40:                                                 pickresult2 = pickresult2.Replace("http://en.wikipedia.org/wiki/", "http://en.wikipedia.org/wiki/" + searhstring)
+                                                    pickresult2 = pickresult2.Replace("http://en.wikipedia.org/wiki/", "http://en.wikipedia.org/wiki/" + searhstring)
                                                     bodytext2 = tmpstr & pickresult2 & searhstring & pickresult & tmpstr4
 
                                                     ' Same reset as in the Word branch. Without it the
@@ -428,7 +428,7 @@ Partial Public Class searchdataread_sort
                                             End If
 
 
-50:                                         If matchPlace = 1 Then imark = TempOBJ + pickresult2.Length + outt.Length + pickresult.Length Else imark = TempOBJ + outt.Length
+                                            If matchPlace = 1 Then imark = TempOBJ + pickresult2.Length + outt.Length + pickresult.Length Else imark = TempOBJ + outt.Length
 
                                         End If
                                     End While

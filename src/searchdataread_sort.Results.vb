@@ -285,7 +285,6 @@ Partial Public Class searchdataread_sort
             End If
         Catch ex As Exception
         End Try
-80:
     End Sub
 
     Private Sub RDBSAVED_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RDBSAVED.CheckedChanged
