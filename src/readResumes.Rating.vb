@@ -458,7 +458,7 @@ Partial Public Class readResumes
     ''' </summary>
     Private Function getextension(ByVal strpath() As String) As String()
         Dim file As String()
-        Dim arrjunk As String() = New String(0) {}
+        Dim arrResumeFiles As String() = New String(0) {}
         Dim indexpoint As Integer = 0
         For i = 0 To strpath.Length - 1
             file = Nothing
@@ -468,15 +468,15 @@ Partial Public Class readResumes
             Dim ext As String
             ext = file(index).ToUpper.Trim
             If ext = "DOC" Or ext = "TXT" Or ext = "HTML" Or ext = "HTM" Or ext = "RTF" Then
-                If (arrjunk(0) <> Nothing) Then
-                    ReDim Preserve arrjunk(arrjunk.Length)
+                If (arrResumeFiles(0) <> Nothing) Then
+                    ReDim Preserve arrResumeFiles(arrResumeFiles.Length)
                 End If
-                arrjunk.SetValue((strpath(i).ToString.Trim), arrjunk.Length - 1)
+                arrResumeFiles.SetValue((strpath(i).ToString.Trim), arrResumeFiles.Length - 1)
 
 
             End If
         Next
-        Return arrjunk
+        Return arrResumeFiles
     End Function
     Private Sub btnFiles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFiles.Click
         Dim strtext As String
@@ -582,7 +582,7 @@ Partial Public Class readResumes
     ''' </summary>
     Private Function getextensionfiles(ByVal strpath() As String) As String()
         Dim file As String()
-        Dim arrjunk As String() = New String(0) {}
+        Dim arrResumeFiles As String() = New String(0) {}
         Dim indexpoint As Integer = 0
         For i = 0 To strpath.Length - 1
             file = Nothing
@@ -591,14 +591,14 @@ Partial Public Class readResumes
             Dim ext As String
             ext = file(index).ToUpper.Trim
             If ext = "DOC" Or ext = "TXT" Or ext = "HTML" Or ext = "HTM" Or ext = "RTF" Then
-                If (arrjunk(0) <> Nothing) Then
-                    ReDim Preserve arrjunk(arrjunk.Length)
+                If (arrResumeFiles(0) <> Nothing) Then
+                    ReDim Preserve arrResumeFiles(arrResumeFiles.Length)
                 End If
-                arrjunk.SetValue((strpath(i).ToString.Trim), arrjunk.Length - 1)
+                arrResumeFiles.SetValue((strpath(i).ToString.Trim), arrResumeFiles.Length - 1)
 
 
             End If
         Next
-        Return arrjunk
+        Return arrResumeFiles
     End Function
 End Class
